@@ -1,0 +1,159 @@
+Imports MySql.Data.MySqlClient
+
+Public Class frm_graph_output_after_recom_like
+    Dim rd As New Random(255)
+    Dim Arr As ArrayList = New ArrayList()
+    Dim Arr_1 As ArrayList = New ArrayList()
+    Dim pos As Integer
+
+    Private Sub frm_node_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.StartPosition = FormStartPosition.Manual
+        Me.Location = New Point(0, 0)
+        Me.Width = 1300
+        Me.Height = 700
+        Me.FormBorderStyle = FormBorderStyle.None
+        Me.ControlBox = False
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.WindowState = FormWindowState.Normal
+        Me.BackColor = Color.White
+        Me.WindowState = FormWindowState.Maximized
+        Me.Refresh()
+    End Sub
+
+    Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+        Me.Close()
+        frm_1_open_project.MdiParent = hazop_main
+        frm_1_open_project.Show()
+        frm_1_open_project.WindowState = FormWindowState.Maximized
+
+    End Sub
+
+    'Function: used to draw pie chart, this function
+    'calls DrawPieChart to draw the pie items
+
+    Sub FinalDrawPieChart()
+        ' The array bound is Arr.Count, so it holds one extra slot that stays zero and is never
+        ' read.
+        Dim ArrMain(Arr.Count) As Integer
+        For i As Integer = 0 To Arr.Count - 1
+            ArrMain(i) = Convert.ToInt32(Arr(i))
+        Next
+        Using Graph1 As Graphics = Me.CreateGraphics()
+            DrawPieChart(ArrMain, Graph1, New Point(200, 140), New Size(150, 150))
+        End Using
+
+    End Sub
+
+
+    'Function: used to draw pie chart, and loop through arraylist
+    Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
+        Dim i, j, cnt As Integer
+        Dim r_percent As Double
+        Dim x, y As Integer
+        Dim ArrCol(10) As Color
+
+        ArrCol(0) = Color.Red
+        ArrCol(1) = Color.Yellow
+        ArrCol(2) = Color.Blue
+        ArrCol(3) = Color.Green
+        ArrCol(4) = Color.Orange
+        ArrCol(5) = Color.LightSkyBlue
+        ArrCol(6) = Color.DeepPink
+        ArrCol(7) = Color.White
+        ArrCol(8) = Color.Aqua
+        ArrCol(9) = Color.Black
+
+        For j = 0 To Arr.Count - 1
+            cnt += PiePercents(j)
+        Next
+
+        r_percent = CInt(0) 'For the moment
+
+        For j = 0 To Arr.Count - 1
+            r_percent = CSng((PiePercents(j) * 100) / cnt)
+        Next
+
+        x = 0
+        y = 130
+
+        ' Colours follow the row order of the query, one ArrCol entry per ranking.
+        For i = 0 To Arr.Count - 1
+            Using br As SolidBrush = New SolidBrush(ArrCol(i))
+                ' Angles come from percentages times 3.6. With counts 3 and 1, the first slice
+                ' sweeps 270 degrees from 0 and the second sweeps 90 degrees from 270.
+                PieGraphic.FillPie(br, New Rectangle(PieLocation, PieSize), CSng(x * 360 / 100), CSng(((PiePercents(i) * 100) / cnt) * 360) / 100)
+
+                'Draw color feature details
+                PieGraphic.FillRectangle(br, 450, y, 20, 20)
+                PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, y))
+                ' Each legend entry sits 30 pixels below the one before it.
+                y += 30
+            End Using
+
+            ' x is an Integer, so each running percentage is rounded. With counts 1 and 2, x
+            ' becomes 33, so the second slice starts at 118.8 degrees, not 120.
+            x = x + ((PiePercents(i) * 100) / cnt)
+        Next
+
+    End Sub
+
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ' The grid is cleared first so a failed query cannot leave rows from an earlier project.
+        DataGridView2.Rows.Clear()
+
+        Try
+
+            Using con As New MySqlConnection("Server = '203.0.113.10';Database='analyticsdb';Uid='<db-user>';Pwd='<db-password>'")
+                con.Open()
+                Using cmd As MySqlCommand = con.CreateCommand()
+
+                    ' GROUP BY gives one row per distinct ranking. COUNT skips rows where
+                    ' count_analytics is NULL.
+                    cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_freq_env FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_freq_env"
+                    cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
+                    cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
+                    cmd.ExecuteNonQuery()
+
+                    Using dr As MySqlDataReader = cmd.ExecuteReader()
+                        Dim k As Integer = 0
+
+                        Dim row As String() = New String() {"Product 1", "1000"}
+                        Dim CountValue As String
+                        Dim Hazop_risk_freq_env As String
+                        While dr.Read()
+                            CountValue = CStr(dr("CountValue"))
+                            Hazop_risk_freq_env = CStr(dr("Hazop_risk_freq_env"))
+
+                            row = New String() {CountValue, Hazop_risk_freq_env}
+                            Me.DataGridView2.Rows.Add(row)
+
+                            k = k + 1
+                        End While
+
+                        con.Close()
+                    End Using
+
+                End Using
+            End Using
+
+        Catch ex As MySqlException
+            MessageBox.Show(ex.Message)
+
+        Finally
+
+        End Try
+        Arr.Clear()
+        Arr_1.Clear()
+
+        ' The chart data is read back from the grid, so the pie and legend always match the listed
+        ' rows. A failed query leaves the grid empty and nothing is drawn.
+        For Each row As DataGridViewRow In DataGridView2.Rows.Cast(Of DataGridViewRow)()
+            Arr.Add(row.Cells(0).Value)
+            Arr_1.Add(row.Cells(1).Value)
+        Next
+
+        FinalDrawPieChart()
+    End Sub
+End Class

@@ -1,0 +1,141 @@
+Imports MySql.Data.MySqlClient
+
+Public Class frm_graph_output_before_recom_rr
+	Dim rd As New Random(255)
+	Dim Arr As New ArrayList
+	Dim Arr_1 As New ArrayList
+	Dim pos As Integer
+
+	Private Sub frm_node_details_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+		Me.StartPosition = FormStartPosition.Manual
+		Me.Location = New Point(0, 0)
+		Me.Width = 1300
+		Me.Height = 700
+
+		Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+		Me.ControlBox = False  'TURNS OFF APPLICATION MENUS
+		Me.MaximizeBox = False  'TURNS OFF APPLICATION MENUS
+		Me.MinimizeBox = False  'TURNS OFF APPLICATION MENUS
+		Me.WindowState = FormWindowState.Normal
+		BackColor = Color.White
+		Me.WindowState = FormWindowState.Maximized
+		Refresh()
+	End Sub
+
+	Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+		Me.Close()
+		frm_1_open_project.MdiParent = hazop_main
+		frm_1_open_project.Show()
+		frm_1_open_project.WindowState = FormWindowState.Maximized
+
+	End Sub
+
+	Sub FinalDrawPieChart()
+		Dim arr_value(Arr.Count) As Integer
+		For i = 0 To Arr.Count - 1
+			arr_value(i) = Convert.ToInt32(Arr(i))
+		Next
+
+		' There is no Paint handler, so the chart is not redrawn when the form repaints.
+		Using g As Graphics = CreateGraphics()
+			DrawPieChart(arr_value, g, New Point(200, 140), New Size(150, 150))
+		End Using
+	End Sub
+
+	Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
+		Dim c As Integer = 0
+		Dim i As Integer
+		For i = 0 To Arr.Count - 1
+			c += PiePercents(i)
+		Next
+
+		Dim total As Double = 0
+		For i = 0 To Arr.Count - 1
+			total = CSng((PiePercents(i) * 100) / c)  'This will define x%
+		Next
+
+		Dim startAngle As Integer = 0
+
+		Dim box_y As Integer = 130
+		Dim b(10) As Color
+
+		b(0) = Color.Red
+		b(1) = Color.Yellow
+		b(2) = Color.Blue
+		b(3) = Color.Green
+		b(4) = Color.Orange
+		b(5) = Color.LightSkyBlue
+		b(6) = Color.DeepPink
+		b(7) = Color.White
+		b(8) = Color.Aqua
+		b(9) = Color.Black
+
+		For i = 0 To Arr.Count - 1
+			' Each ranking takes the colour at its row index. b only has indices 0 to 10.
+			Using Piebrush As New SolidBrush(b(i))
+				' Angles are in degrees, taken from each share of the total. Counts 3 and 1 give c
+				' = 4: the first slice is 75%, so 270°. The second starts at 75 × 3.6 = 270° and
+				' sweeps 90°.
+				PieGraphic.FillPie(Piebrush, New Rectangle(PieLocation, PieSize), startAngle * 360 / 100, CSng(((PiePercents(i) * 100) / c) * 360) / 100)
+				PieGraphic.FillRectangle(Piebrush, 450, box_y, 20, 20)
+				PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, box_y))
+				box_y += 30
+			End Using
+			' startAngle keeps whole percents, so shares are rounded as they add up. Counts 1 and
+			' 2 start the second slice at 33%, which is 118.8°.
+			startAngle += (PiePercents(i) * 100) / c
+		Next
+
+	End Sub
+
+	Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+
+
+		' Clearing first stops repeated clicks from adding rows again.
+		DataGridView2.Rows.Clear()
+		Try
+			Using con As New MySqlConnection("Server = '203.0.113.10';Database='app_db';Uid='<db_user>';Pwd='<db_password>'")
+				con.Open()
+				Using cmd As MySqlCommand = con.CreateCommand
+					cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_ranking_assets FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_ranking_assets"
+					cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
+					cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
+					cmd.ExecuteNonQuery()
+
+					Using DR As MySqlDataReader = cmd.ExecuteReader
+						Dim ii As Integer = 0
+						Dim s(1) As String
+						s = {"Product 1", "1000"}
+						While DR.Read
+							Dim str1 As String = DR("CountValue")
+							Dim str2 As String = DR("Hazop_risk_ranking_assets")
+							s = {str1, str2}
+							DataGridView2.Rows.Add(s)
+							ii += 1
+						End While
+						con.Close()
+					End Using
+				End Using
+			End Using
+		Catch myerror As MySqlException
+			MessageBox.Show(myerror.Message)
+		Finally
+
+		End Try
+
+
+		Arr.Clear()
+		Arr_1.Clear()
+		' The chart and legend follow the grid's row order: column 0 is the count and column 1 is
+		' the ranking.
+		For Each row As DataGridViewRow In DataGridView2.Rows
+			Arr.Add(row.Cells(0).Value)
+			Arr_1.Add(row.Cells(1).Value)
+		Next
+		FinalDrawPieChart()
+
+	End Sub
+
+
+End Class
