@@ -134,7 +134,7 @@ Public Class frm_hazopid_details_edit
 
         Try
 
-            Using conn As MySqlConnection = New MySqlConnection("Server = '203.0.113.10';Database='hazop_db';Uid='DB_USER';Pwd='DB_PASSWORD'")
+            Using conn As MySqlConnection = New MySqlConnection(connection_string)
                 Dim cmd As MySqlCommand
                 conn.Open()
 
@@ -243,7 +243,7 @@ Public Class frm_hazopid_details_edit
 
 
         Try
-            Using conn As MySqlConnection = New MySqlConnection("Server = '203.0.113.10';Database='hazop_db';Uid='DB_USER';Pwd='DB_PASSWORD'")
+            Using conn As MySqlConnection = New MySqlConnection(connection_string)
                 conn.Open()
                 Using command As MySqlCommand = conn.CreateCommand()
 

@@ -132,7 +132,7 @@ Public Class frm_analytics_single_criteria_actionid
             Try
 
 
-                Using SQLCON As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='<db_user>';Pwd='<db_password>'")
+                Using SQLCON As New MySqlConnection(connection_string)
                     SQLCON.Open()
                     Using cmd As MySqlCommand = SQLCON.CreateCommand
 

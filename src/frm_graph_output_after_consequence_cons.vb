@@ -101,7 +101,7 @@ Public Class frm_graph_output_after_consequence_cons
         ' division by a zero total happens then.
         DataGridView2.Rows.Clear()
         Try
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='YOUR_DB_PASSWORD'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Using cmd As MySqlCommand = con.CreateCommand
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_severity_personnel FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_severity_personnel"

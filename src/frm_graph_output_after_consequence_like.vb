@@ -97,7 +97,7 @@ Public Class frm_graph_output_after_consequence_like
         Dim rowCount As Integer
         Try
             'open connection
-            Using connection As New MySqlConnection("Server = '203.0.113.10';Database='hazop_db';Uid='<db_user>';Pwd='<db_password>'")
+            Using connection As New MySqlConnection(connection_string)
                 connection.Open()
                 ' wrap your command in a using statement too!
                 Using command As MySqlCommand = connection.CreateCommand()

@@ -92,7 +92,7 @@ Public Class frm_graph_output_after_consequence_rr
         DataGridView2.Rows.Clear()
         Try
 
-            Using conn As New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='dbuser';Pwd='<password>'")
+            Using conn As New MySqlConnection(connection_string)
                 conn.Open()
                 Using cmd As MySqlCommand = conn.CreateCommand
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_ranking_personnel FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_ranking_personnel"

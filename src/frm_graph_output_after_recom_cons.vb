@@ -114,7 +114,7 @@ Public Class frm_graph_output_after_recom_cons
         ' grid and nothing is drawn.
         DataGridView2.Rows.Clear()
         Try
-            Using cnn As New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='appuser';Pwd='<password>'")
+            Using cnn As New MySqlConnection(connection_string)
                 cnn.Open()
                 Using cmd As MySqlCommand = cnn.CreateCommand()
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_severity_env FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_severity_env"

@@ -105,7 +105,7 @@ Public Class frm_graph_output_after_recom_like
 
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='analyticsdb';Uid='<db-user>';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Using cmd As MySqlCommand = con.CreateCommand()
 

@@ -103,9 +103,7 @@ Public Class frm_graph_output_after_recom_rr
         Dim mysql_conn As String
 
         Try
-            mysql_conn = "Server = '203.0.113.10';" &
-                     "Database='sample_db';" &
-                          "Uid='db_user';Pwd='<password>'"
+            mysql_conn = connection_string
 
             Using objConn_mysql As New MySqlConnection(mysql_conn)
                 objConn_mysql.Open()

@@ -102,7 +102,7 @@ Public Class frm_graph_output_before_recom_cons
         DataGridView2.Rows.Clear()    'Clear Datagrid view
 
         Try
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='appuser';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
 
                 con.Open()
                 Using cmd As MySqlCommand = con.CreateCommand

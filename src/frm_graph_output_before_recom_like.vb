@@ -111,7 +111,7 @@ Public Class frm_graph_output_before_recom_like
         ' The grid is cleared first so repeated clicks do not pile up old rows.
         Me.DataGridView2.Rows.Clear()
         Try
-            Using SQLConnection As New MySqlConnection("Server = '203.0.113.10';Database='analyticsdb';Uid='dbuser';Pwd='<password>'")
+            Using SQLConnection As New MySqlConnection(connection_string)
                 SQLConnection.Open()
                 Using SQLCommand As MySqlCommand = SQLConnection.CreateCommand()
                     ' The query returns one row per likelihood ranking with its count, limited to

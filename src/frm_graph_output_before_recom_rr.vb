@@ -95,7 +95,7 @@ Public Class frm_graph_output_before_recom_rr
 		' Clearing first stops repeated clicks from adding rows again.
 		DataGridView2.Rows.Clear()
 		Try
-			Using con As New MySqlConnection("Server = '203.0.113.10';Database='app_db';Uid='<db_user>';Pwd='<db_password>'")
+			Using con As New MySqlConnection(connection_string)
 				con.Open()
 				Using cmd As MySqlCommand = con.CreateCommand
 					cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_ranking_assets FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_ranking_assets"

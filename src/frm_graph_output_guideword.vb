@@ -119,7 +119,7 @@ Public Class frm_graph_output_guideword
 
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='<database>';Uid='<db_user>';Pwd='<db_password>'")
+            Using con As New MySqlConnection(connection_string)
 
                 con.Open()
 

@@ -95,7 +95,7 @@ Public Class frm_graph_output_guideword_parameter
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         DataGridView2.Rows.Clear()
         Try
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='<db-user>';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Using cmd = con.CreateCommand
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,guideword_parameter FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY guideword_parameter"

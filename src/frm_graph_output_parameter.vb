@@ -100,7 +100,7 @@ Public Class frm_graph_output_parameter
         ' Cleared first so rows from an earlier click are not charted again.
         DataGridView2.Rows.Clear()
         Try
-            Using MySQLConn As New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='app_user';Pwd='<password>'")
+            Using MySQLConn As New MySqlConnection(connection_string)
                 MySQLConn.Open()
 
                 Using MySQLComm As MySqlCommand = MySQLConn.CreateCommand()

@@ -97,7 +97,7 @@ ByVal PieSize As Size)
         DataGridView2.Rows.Clear()
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='analyticsdb';Uid='<db_user>';Pwd='<db_password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Using cmd As MySqlCommand = con.CreateCommand
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,action_priority FROM table5 Where user_email_address = @user_email_address AND Action_Project_Name = @project_name GROUP BY action_priority"

@@ -94,7 +94,7 @@ Public Class frm_graph_output_status
         DataGridView2.Rows.Clear()
 
         Try
-            Using conn As MySqlConnection = New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='dbuser';Pwd='YOUR_PASSWORD'")
+            Using conn As MySqlConnection = New MySqlConnection(connection_string)
                 conn.Open()
                 Using command As MySqlCommand = conn.CreateCommand()
                     command.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Status_Action FROM table5 Where user_email_address = @user_email_address AND Action_Project_Name = @project_name GROUP BY Status_Action"

@@ -174,7 +174,7 @@ Public Class frm_hazopid_add
         End If
 
         Try
-            Using conn As New MySqlConnection("Server = '203.0.113.10';Database='hazopdb';Uid='<db_user>';Pwd='<db_password>'")
+            Using conn As New MySqlConnection(connection_string)
                 conn.Open()
                 Using Command4 As MySqlCommand = conn.CreateCommand
                     ' The 32 columns and the @c1..@c32 values pair by position. Adding or moving a
@@ -275,7 +275,7 @@ Public Class frm_hazopid_add
     ''' </summary>
     Private Sub table_1_data_entry()
         Try
-            Using conn As New MySqlConnection("Server = '203.0.113.10';Database='hazopdb';Uid='<db_user>';Pwd='<db_password>'")
+            Using conn As New MySqlConnection(connection_string)
                 conn.Open()
                 Using Command2 As MySqlCommand = conn.CreateCommand
                     Command2.CommandText = "Insert into table1(user_email_address,Project_Name,Node_Name,Hazop_ID_Name,Project_Node_HazopID_Name) values (@c1,@c2,@c3,@c4,@c5)"
@@ -309,7 +309,7 @@ Public Class frm_hazopid_add
     Private Sub Duplicate_hazopid_check()
         MysqlConn = New MySqlConnection()
         MysqlConn.ConnectionString =
-            "Server = '203.0.113.10';Database='hazopdb';Uid='<db_user>';Pwd='<db_password>'"
+            connection_string
         Dim MysqlDtrd As MySqlDataReader
         Try
             Dim Query As String

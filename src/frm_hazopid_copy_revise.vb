@@ -177,7 +177,7 @@ Public Class frm_hazopid_copy_revise
             End If
         End If
 
-        Using conn As New MySqlConnection("Server = '203.0.113.10';Database='hazopdb';Uid='dbuser';Pwd='YOUR_PASSWORD'")
+        Using conn As New MySqlConnection(connection_string)
             conn.Open()
             Using command As MySqlCommand = conn.CreateCommand
                 command.CommandText = "Insert into table4 (Hazop_ID_name,Classification_hazop,Description_hazop,Drawing_hazop,Team_members_hazop,review_date_hazop,guide_word_hazop,parameter_hazop,deviation_hazop,cause_hazop,consequence_hazop,present_control_hazop,comment_hazop,risk_hazop,sil_hazop,lop_hazop,Hazop_Project_Name,Hazop_Node_Name,Hazop_remarks_1,Hazop_remarks_2,Hazop_risk_freq_personnel,Hazop_risk_severity_personnel,Hazop_risk_ranking_personnel,Hazop_risk_freq_assets,Hazop_risk_severity_assets,Hazop_risk_ranking_assets,Hazop_risk_freq_env,Hazop_risk_severity_env,Hazop_risk_ranking_env,Hazop_item_identification,user_email_address,guideword_parameter) Values (@c1,@c2,@c3,@c4,@c5,@c6,@c7,@c8,@c9,@c10,@c11,@c12,@c13,@c14,@c15,@c16,@c17,@c18,@c19,@c20,@c21,@c22,@c23,@c24,@c25,@c26,@c27,@c28,@c29,@c30,@c31,@c32)"
@@ -255,7 +255,7 @@ Public Class frm_hazopid_copy_revise
     ''' Adds the table1 row that pairs the user, project and node with the new HazopID.
     ''' </summary>
     Private Sub table_1_data_entry()
-        Using conn As New MySqlConnection("Server = '203.0.113.10';Database='hazopdb';Uid='dbuser';Pwd='YOUR_PASSWORD'")
+        Using conn As New MySqlConnection(connection_string)
             conn.Open()
             Using command As MySqlCommand = conn.CreateCommand
                 command.CommandText = "Insert into table1(user_email_address,Project_Name,Node_Name,Hazop_ID_Name,Project_Node_HazopID_Name) values (@c1,@c2,@c3,@c4,@c5)"
@@ -279,7 +279,7 @@ Public Class frm_hazopid_copy_revise
     ''' </summary>
     Private Sub Duplicate_hazopid_check()
         MysqlConn = New MySqlConnection
-        MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hazopdb';Uid='dbuser';Pwd='YOUR_PASSWORD'"
+        MysqlConn.ConnectionString = connection_string
         Dim Reader_1 As MySqlDataReader
         Dim Query_1 As String
         Try
@@ -317,7 +317,7 @@ Public Class frm_hazopid_copy_revise
 
         Dim rdr As MySqlDataReader
 
-        Using conn As New MySqlConnection("Server = '203.0.113.10';Database='hazopdb';Uid='dbuser';Pwd='YOUR_PASSWORD'")
+        Using conn As New MySqlConnection(connection_string)
             conn.Open()
             Dim command As MySqlCommand = New MySqlCommand("Select * from table4 Where Hazop_Project_Name = @project And Hazop_Node_Name = @node And Hazop_ID_Name = @hazopid And user_email_address = @email", conn)
             command.Parameters.AddWithValue("@project", global_variables.project_tvnode_lbl)

@@ -138,7 +138,7 @@ Public Class frm_hazopid_delete
         Try
 
             Dim cmd As MySqlCommand
-            Using Conn As New MySqlConnection("Server = '203.0.113.10';Database='hazop_db';Uid='<db-user>';Pwd='<db-password>'")
+            Using Conn As New MySqlConnection(connection_string)
 
                 Conn.Open()
 
@@ -244,7 +244,7 @@ Public Class frm_hazopid_delete
 
             Dim cmd As MySqlCommand
 
-            Using Conn As New MySqlConnection("Server = '203.0.113.10';Database='hazop_db';Uid='<db-user>';Pwd='<db-password>'")
+            Using Conn As New MySqlConnection(connection_string)
 
                 Conn.Open()
 
@@ -259,7 +259,7 @@ Public Class frm_hazopid_delete
 
             End Using
 
-            Using Conn2 As New MySqlConnection("Server = '203.0.113.10';Database='hazop_db';Uid='<db-user>';Pwd='<db-password>'")
+            Using Conn2 As New MySqlConnection(connection_string)
 
                 Dim cmd2 As MySqlCommand
 
@@ -286,7 +286,7 @@ Public Class frm_hazopid_delete
 
         Try
 
-            Using Conn3 As New MySqlConnection("Server = '203.0.113.10';Database='hazop_db';Uid='<db-user>';Pwd='<db-password>'")
+            Using Conn3 As New MySqlConnection(connection_string)
 
                 Dim cmd3 As MySqlCommand
 

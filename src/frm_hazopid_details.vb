@@ -152,7 +152,7 @@ Public Class frm_hazopid_details
         cbx_risk_ranking_env.Items.Add("Critical")
 
         Try
-            Using MysqlConn As New MySqlConnection("Server = '203.0.113.10';Database='hazop_db';Uid='db_user';Pwd='<password>'")
+            Using MysqlConn As New MySqlConnection(connection_string)
                 MysqlConn.Open()
                 ' Rows are limited to the signed-in user's email as well as the project, node and
                 ' ID names. Another user's entry with the same names is never loaded.

@@ -119,7 +119,7 @@ Public Class frm_hazopid_details_original
         Try
 
             ' A new connection is opened on each load and released when the Using block ends.
-            Using conn As New MySqlConnection("Server = '203.0.113.10';Database='hazopdb';Uid='<db-user>';Pwd='<db-password>'") ' build up database connection for development
+            Using conn As New MySqlConnection(connection_string) ' build up database connection for development
                 conn.Open() ' create a conection and open 
                 ' All four values must match, so a user only sees entries stored under their own
                 ' email address.

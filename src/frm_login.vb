@@ -67,7 +67,7 @@ Public Class frm_login
                                 MsgBox("Time Limit exceeded", MsgBoxStyle.Information, "Hazop Software - Alert Message")
                             Else
                                 MysqlConn = New MySqlConnection
-                                MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+                                MysqlConn.ConnectionString = connection_string
 
                                 Dim reader1 As MySqlDataReader
 
@@ -150,7 +150,7 @@ Public Class frm_login
     Private Sub License_checking()
         Try
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+            MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
 
             Dim reader As MySqlDataReader
@@ -213,7 +213,7 @@ Public Class frm_login
         'Window Name - Login Window // Action - Entry Module // Parameter 1 - Login Success // Parameter 3 - IP Address, Email Address, Host Name
         Try
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+            MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
             Dim query1 As String
             Dim email_address As String = tbx_email_address.Text
@@ -261,7 +261,7 @@ Public Class frm_login
 
         Try
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+            MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
             Dim query1 As String
             Dim email_address As String = tbx_email_address.Text
@@ -281,7 +281,7 @@ Public Class frm_login
 
 
         Try
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Using cmd1 As MySqlCommand = con.CreateCommand()
                     cmd1.CommandText = "Insert into tbl_hazop_user_login_logout_data(email_address,login_date,login_time,logout_date,logout_time,host_name,user_ip_address,login_status,session_code,login_date_time_crash) values (@c1,@c2,@c3,@c4,@c5,@c6,@c7,@c8,@c9,@c10)"
@@ -307,7 +307,7 @@ Public Class frm_login
         End Try
         Try
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+            MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
             Dim query1 As String
             Dim email_address As String = tbx_email_address.Text
@@ -398,7 +398,7 @@ Public Class frm_login
                     random_value1 = random_value                'Converting Function variable to global variable
                     Try
                         MysqlConn = New MySqlConnection
-                        MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+                        MysqlConn.ConnectionString = connection_string
                         MysqlConn.Open()
                         Dim query1 As String
                         Dim email_address As String = tbx_email_address.Text
@@ -450,7 +450,7 @@ Public Class frm_login
         Dim dtbl As New DataTable()
         Dim query_str As String = "SELECT * FROM `tbl_hazop_user_login_logout_data` WHERE session_code = @session_code  And time_sw_used <> 0  "
 
-        Using MysqlConn As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>';Convert Zero Datetime=True")
+        Using MysqlConn As New MySqlConnection(connection_string & ";Convert Zero Datetime=True")
             Try
                 MysqlConn.Open()
                 sdb = New MySqlDataAdapter(query_str, MysqlConn)
@@ -473,7 +473,7 @@ Public Class frm_login
 
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Dim cmd As New MySqlCommand("Select * from `tbl_hazop_user_login` Where session_code = @session_code", con)
                 cmd.Parameters.AddWithValue("@session_code", global_variables.session_code)
@@ -502,7 +502,7 @@ Public Class frm_login
     Private Sub verification_code_reset_to_zero()
         Try
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+            MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
             Dim query1 As String
             Dim email_address As String = tbx_email_address.Text
@@ -528,7 +528,7 @@ Public Class frm_login
         global_variables.user_email_address = tbx_email_address.Text
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Dim cmd As New MySqlCommand("Select * from `tbl_hazop_user_login` Where session_code = @session_code AND email_address = @email_address", con)
                 cmd.Parameters.AddWithValue("@session_code", global_variables.session_code)
@@ -558,7 +558,7 @@ Public Class frm_login
         global_variables.user_email_address = tbx_email_address.Text
         Try
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+            MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
             Dim query1 As String
             Dim email_address As String = tbx_email_address.Text
@@ -582,7 +582,7 @@ Public Class frm_login
         global_variables.user_email_address = tbx_email_address.Text
         Try
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'"
+            MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
             Dim query1 As String
             Dim email_address As String = tbx_email_address.Text
@@ -606,7 +606,7 @@ Public Class frm_login
         global_variables.user_email_address = tbx_email_address.Text
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Dim login_status1 As Integer = 0
                 Dim cmd As New MySqlCommand("Select * from `tbl_hazop_user_login` Where session_code = @session_code AND email_address = @email_address AND login_status = @login_status", con)
@@ -638,7 +638,7 @@ Public Class frm_login
         global_variables.user_email_address = tbx_email_address.Text
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Dim login_status1 As Integer = 1
                 Dim cmd As New MySqlCommand("Select * from `tbl_hazop_user_login` Where session_code = @session_code AND email_address = @email_address AND login_status = @login_status", con)
@@ -669,7 +669,7 @@ Public Class frm_login
         global_variables.user_email_address = tbx_email_address.Text
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Dim login_status1 As Integer = 1
                 Dim cmd As New MySqlCommand("Select * from `tbl_hazop_user_login_logout_data` Where session_code = @session_code AND email_address = @email_address AND login_status = @login_status ORDER BY login_date_time_crash DESC", con)
@@ -709,7 +709,7 @@ Public Class frm_login
 
 
         Try
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Using cmd1 As MySqlCommand = con.CreateCommand()
                     cmd1.CommandText = "Insert into tbl_hazop_user_login_logout_data(email_address,login_date,login_time,logout_date,logout_time,host_name,user_ip_address,login_status,time_sw_used,session_code) values (@c1,@c2,@c3,@c4,@c5,@c6,@c7,@c8,@c9,@c10)"
@@ -741,7 +741,7 @@ Public Class frm_login
         global_variables.user_email_address = tbx_email_address.Text
         Try
 
-            Using con As New MySqlConnection("Server = '203.0.113.10';Database='hjmysqldb';Uid='app_db_user';Pwd='<db-password>'")
+            Using con As New MySqlConnection(connection_string)
                 con.Open()
                 Dim cmd As New MySqlCommand("Select * from `tbl_hazop_user_login` Where session_code = @session_code AND email_address = @email_address", con)
                 cmd.Parameters.AddWithValue("@session_code", global_variables.session_code)

@@ -105,7 +105,7 @@ Public Class frm_node_add
         End If
 
         Try
-            Using cn As New MySqlConnection("Server = '203.0.113.10';Database='exampledb';Uid='example_user';Pwd='<password>'")
+            Using cn As New MySqlConnection(connection_string)
                 cn.Open()
                 Using cmd As MySqlCommand = cn.CreateCommand()
                     cmd.CommandText = ("Insert into table3(Node_Name,Node_Description,Node_Design_Intent,Node_Team_Members,Node_Start_date,Node_Completion_date,Node_Project_Name,Node_dwg_and_doc,Node_remarks_1,Node_remarks_2,user_email_address) values (@c1,@c2,@c3,@c4,@c5,@c6,@c7,@c8,@c9,@c10,@c11)")
@@ -159,7 +159,7 @@ Public Class frm_node_add
         End Try
     End Sub
     Private Sub table_1_data_entry()
-        Using cn As New MySqlConnection("Server = '203.0.113.10';Database='exampledb';Uid='example_user';Pwd='<password>'")
+        Using cn As New MySqlConnection(connection_string)
             cn.Open()
             Using cmd As MySqlCommand = cn.CreateCommand()
                 cmd.CommandText = ("Insert into table1(user_email_address,Project_Name,Node_Name,Project_Node_Name) values (@c1,@c2,@c3,@c4)")
@@ -180,7 +180,7 @@ Public Class frm_node_add
     ''' </summary>
     Private Sub Duplicate_node_check()
         MysqlConn = New MySqlConnection
-        MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='exampledb';Uid='example_user';Pwd='<password>'"
+        MysqlConn.ConnectionString = connection_string
         Try
             Dim Reader_1 As MySqlDataReader
             MysqlConn.Open()

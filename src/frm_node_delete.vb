@@ -44,7 +44,7 @@ Public Class frm_node_delete
         Call frm_user_login_status_checking.user_login_status_checking()
 
         Try
-            Using conn = New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='appuser';Pwd='YOUR_PASSWORD'")
+            Using conn = New MySqlConnection(connection_string)
                 conn.Open()
                 Dim cmd = New MySqlCommand("Select * from table3 Where Node_Project_Name = @project And Node_Name = @node And user_email_address = @email", conn)
                 cmd.Parameters.AddWithValue("@project", project_tvnode_lbl)
@@ -105,7 +105,7 @@ Public Class frm_node_delete
         ' leaves the earlier deletes in place. If table3 fails, table5 is skipped, but table4 and
         ' table1 still run.
         Try
-            Using conn = New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='appuser';Pwd='YOUR_PASSWORD'")
+            Using conn = New MySqlConnection(connection_string)
                 'Deleting the record Based on the node name and project name in table 3
                 conn.Open()
 
@@ -118,7 +118,7 @@ Public Class frm_node_delete
                 conn.Close()
             End Using
 
-            Using conn = New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='appuser';Pwd='YOUR_PASSWORD'")
+            Using conn = New MySqlConnection(connection_string)
                 'deleting the action record based on the ProjectNode and NodeName
                 conn.Open()
 
@@ -140,7 +140,7 @@ Public Class frm_node_delete
         ' This is a separate Try, so hazard rows are still removed after an error in the block
         ' above.
         Try
-            Using conn = New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='appuser';Pwd='YOUR_PASSWORD'")
+            Using conn = New MySqlConnection(connection_string)
                 'deleting the Hazop record for the node chosen
                 conn.Open()
 
@@ -157,7 +157,7 @@ Public Class frm_node_delete
 
         End Try
         Try
-            Using conn = New MySqlConnection("Server = '203.0.113.10';Database='appdb';Uid='appuser';Pwd='YOUR_PASSWORD'")
+            Using conn = New MySqlConnection(connection_string)
                 'deleting the record for the node chosen in table 1
                 conn.Open()
 

@@ -29,7 +29,7 @@ Public Class frm_node_details
 
         Try
 
-            Using mysql_conn As New MySqlConnection("Server = '203.0.113.10';Database='nodesdb';Uid='<db-user>';Pwd='<db-password>'")
+            Using mysql_conn As New MySqlConnection(connection_string)
                 Dim mysql_cmd As MySqlCommand
 
                 mysql_conn.Open()

@@ -38,7 +38,7 @@ Public Class frm_node_details_edit
         frm_user_login_status_checking.user_login_status_checking()
 
         Try
-            Using mySqlConn As New MySqlConnection("Server = '203.0.113.10';Database='nodedb';Uid='app_user';Pwd='YOUR_DB_PASSWORD'")
+            Using mySqlConn As New MySqlConnection(connection_string)
 
                 mySqlConn.Open()
 
@@ -128,7 +128,7 @@ Public Class frm_node_details_edit
 
 
         Try
-            Using connection As New MySqlConnection("Server = '203.0.113.10';Database='nodedb';Uid='app_user';Pwd='YOUR_DB_PASSWORD'")
+            Using connection As New MySqlConnection(connection_string)
                 connection.Open()
 
                 Using myCommand As MySqlCommand = connection.CreateCommand()

@@ -104,7 +104,7 @@ Public Class frm_project_add
     Private Sub table_1_data_entry()
 #Region "writing data in table 1"
         Try
-            Using Connect As New MySqlConnection("Server = '203.0.113.10';Database='hazopdb';Uid='dbuser';Pwd='<password>'")
+            Using Connect As New MySqlConnection(connection_string)
                 Connect.Open()
 
                 Using Command As MySqlCommand = Connect.CreateCommand()
@@ -129,7 +129,7 @@ Public Class frm_project_add
     Private Sub Duplicate_project_check()
 
         MysqlConn = New MySqlConnection
-        MysqlConn.ConnectionString = "Server = '203.0.113.10';Database='hazopdb';Uid='dbuser';Pwd='<password>'"
+        MysqlConn.ConnectionString = connection_string
 
         Dim MysqlCommand As MySqlCommand
         Dim mysqlread As MySqlDataReader
@@ -187,7 +187,7 @@ Public Class frm_project_add
                 tbx_project_name.Focus()
             Else
                 Try
-                    Using Connect As New MySqlConnection("Server = '203.0.113.10';Database='hazopdb';Uid='dbuser';Pwd='<password>'")
+                    Using Connect As New MySqlConnection(connection_string)
                         Connect.Open()
 
                         Using Command As MySqlCommand = Connect.CreateCommand()

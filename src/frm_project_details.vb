@@ -29,7 +29,7 @@ Public Class frm_project_details
         Call frm_user_login_status_checking.user_login_status_checking()
 
         Try
-            Using sqlConn As New MySqlConnection("Server = '203.0.113.10';Database='project_db';Uid='<db_user>';Pwd='<db_password>';Allow User Variables='True'")
+            Using sqlConn As New MySqlConnection(connection_string & ";Allow User Variables='True'")
                 sqlConn.Open()
                 Dim sqlCmd As New MySqlCommand(" Select * from table2 Where Project_Name = @project_name And user_email_address = @user_email_address  ", sqlConn)
                 ' Filtering on both project name and email keeps the query to the signed-in user's

@@ -22,7 +22,7 @@ Public Class frm_project_details_edit
         ' The login status check runs before any database access.
         call  frm_user_login_status_checking.user_login_status_checking()
         Try
-            Using dbconneciton As New MySqlConnection("Server = '203.0.113.10';Database='projectsdb';Uid='app_user';Pwd='YOUR_DB_PASSWORD'")
+            Using dbconneciton As New MySqlConnection(connection_string)
                 dbconneciton.Open()
                 ' Both keys are needed because the same project name can exist under different
                 ' user email addresses.
@@ -96,7 +96,7 @@ Public Class frm_project_details_edit
         string_completiondate = scd_year & "/" & scd_month & "/" & scd_day
 
         Try
-            Using dbconneciton As New MySqlConnection("Server = '203.0.113.10';Database='projectsdb';Uid='app_user';Pwd='YOUR_DB_PASSWORD'")
+            Using dbconneciton As New MySqlConnection(connection_string)
                 dbconneciton.Open()
                 Using dbcommand = dbconneciton.CreateCommand
                     ' The WHERE clause uses the same two keys as the load. Project_Name is never

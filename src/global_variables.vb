@@ -56,4 +56,17 @@ Module global_variables
     'DateCheck textbox data
     Public date_check_textbox_data As String
 
+    'Licence check: internet connectivity flags, expiry date, current internet date and days left
+    Public internet_connectivity_status_output As Long
+    Public final_allowed_date_string_converted_date As Date
+    Public current_internet_date As Date
+    Public days_diff_final_allowed_date_string_and_current_internet_date As Long
+
+    'Database connection string, from the program's config file
+    Public ReadOnly Property connection_string As String
+        Get
+            Return Configuration.ConfigurationManager.ConnectionStrings("hazopdb").ConnectionString
+        End Get
+    End Property
+
 End Module

@@ -1,0 +1,21 @@
+#!/usr/bin/env bash
+# Starts what the program needs on this machine (MariaDB with the schema loaded, and Xvfb when
+# there is no display), then:
+#   bash run.sh test    builds the program and runs its tests
+#   bash run.sh start   builds the program and starts it at its login window
+set -euo pipefail
+cd "$(dirname "$0")"
+
+service mariadb start >/dev/null 2>&1 || service mariadb status >/dev/null
+mariadb < src/schema.sql
+
+if [ -z "${DISPLAY:-}" ]; then
+  export DISPLAY=:99
+  [ -e /tmp/.X11-unix/X99 ] || { Xvfb :99 -screen 0 1400x900x24 >/dev/null 2>&1 & sleep 2; }
+fi
+
+case "${1:-}" in
+  test) dotnet test tests/quatalin.Tests.vbproj ;;
+  start) dotnet build src/quatalin.vbproj && mono src/bin/Debug/net48/quatalin.exe ;;
+  *) echo "usage: bash run.sh test|start" >&2; exit 2 ;;
+esac

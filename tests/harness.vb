@@ -1,0 +1,116 @@
+Imports System.Reflection
+Imports System.Threading
+Imports MySql.Data.MySqlClient
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs every test's steps on one UI thread, so that the program's default form instances are
+''' shared, and answers each message box the steps show, keeping its caption and text.
+''' </summary>
+Module harness
+    Public Const user As String = "user@example.com"
+    Public Const session As String = "S1"
+    Public Const title As String = "Hazop Software - Alert Message"
+
+    Private invoker As Control
+    Private ReadOnly messages As New List(Of String)
+
+    ''' <summary>Runs the steps on the UI thread and returns "caption: text" of each message box.</summary>
+    Public Function run(steps As Action) As List(Of String)
+        If invoker Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            Dim thread As New Thread(Sub()
+                                         invoker = New Control()
+                                         invoker.CreateControl()
+                                         ready.Set()
+                                         Application.Run()
+                                     End Sub)
+            thread.SetApartmentState(ApartmentState.STA)
+            thread.IsBackground = True
+            thread.Start()
+            ready.WaitOne()
+        End If
+        messages.Clear()
+        invoker.Invoke(Sub()
+                           Dim answer As New Windows.Forms.Timer With {.Interval = 50}
+                           AddHandler answer.Tick, AddressOf answer_message_boxes
+                           answer.Start()
+                           Try
+                               steps()
+                               Application.DoEvents()
+                           Finally
+                               answer.Dispose()
+                           End Try
+                       End Sub)
+        Return New List(Of String)(messages)
+    End Function
+
+    Private Sub answer_message_boxes(sender As Object, e As EventArgs)
+        For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If box.GetType().Name = "MessageBoxForm" Then
+                Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                messages.Add(box.Text & ": " & CStr(text.GetValue(box)))
+                box.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs SQL against the program's database, with @p0, @p1, ... as the values.</summary>
+    Public Function sql(statement As String, ParamArray values() As Object) As DataTable
+        Dim rows As New DataTable()
+        Using conn As New MySqlConnection(quatalin.connection_string)
+            conn.Open()
+            Dim cmd As New MySqlCommand(statement, conn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            rows.Load(cmd.ExecuteReader())
+        End Using
+        Return rows
+    End Function
+
+    ''' <summary>
+    ''' Closes every form, empties the tables and adds the user's account, allowed and not logged
+    ''' in, with the verification code given.
+    ''' </summary>
+    Public Sub new_database(Optional verification_code As String = "0")
+        run(Sub()
+                For Each open_form As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    open_form.Close()
+                Next
+            End Sub)
+        For Each table As String In {"tbl_hazop_user_login", "tbl_hazop_user_login_logout_data", "table1", "table2", "table3", "table4", "table5"}
+            sql("DELETE FROM " & table)
+        Next
+        sql("INSERT INTO tbl_hazop_user_login (email_address, session_code, verification_code, duration_sw_allowed, expiry_date) VALUES (@p0, @p1, @p2, 1000, '31-12-2099')", user, session, verification_code)
+    End Sub
+
+    ''' <summary>
+    ''' Starts behind the licence check as frm_login's entry_module does: the user logged in on
+    ''' this machine, the globals set, then hazop_main and frm_1_open_project shown.
+    ''' </summary>
+    Public Sub signed_in()
+        new_database()
+        sql("UPDATE tbl_hazop_user_login SET login_status = 1, host_name = @p0", Net.Dns.GetHostName)
+        run(Sub()
+                quatalin.user_email_address = user
+                quatalin.session_code = session
+                forms.hazop_main.Show()
+                forms.frm_1_open_project.MdiParent = forms.hazop_main
+                forms.frm_1_open_project.Show()
+            End Sub)
+    End Sub
+
+    ''' <summary>The program's default form instances, as its own code reaches them.</summary>
+    Public ReadOnly Property forms As quatalin.My.MyProject.MyForms
+        Get
+            Return quatalin.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>The open form of this type, or Nothing.</summary>
+    Public Function open_form(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).FirstOrDefault()
+    End Function
+End Module

@@ -1,0 +1,40 @@
+Imports quatalin
+
+''' <summary>The main window's tree, and the status check that each screen runs on Load.</summary>
+Public Class main_window_tests
+
+    <Fact>
+    Public Sub tree_shows_the_users_table1_rows_and_a_selection_sets_the_globals()
+        signed_in()
+        sql("INSERT INTO table1 (user_email_address, Project_Name, Node_Name, Hazop_ID_Name) VALUES " &
+            "(@p0, 'P1', NULL, NULL), (@p0, 'P1', 'N1', NULL), (@p0, 'P1', 'N1', 'H1'), (@p0, 'P1', 'N2', NULL), " &
+            "(@p0, 'P2', NULL, NULL), ('other@example.com', 'P3', NULL, NULL)", user)
+        run(Sub()
+                forms.frm_1_open_project.Close()
+                Dim tree As New frm_1_open_project With {.MdiParent = forms.hazop_main}
+                tree.Show()
+                Dim projects As TreeNodeCollection = tree.tvw_projects.Nodes
+                Assert.Equal({"P1", "P2"}, projects.Cast(Of TreeNode).Select(Function(entry) entry.Text))
+                Assert.Equal({"N1", "N2"}, projects(0).Nodes.Cast(Of TreeNode).Select(Function(entry) entry.Text))
+                Assert.Equal("H1", projects(0).Nodes(0).Nodes(0).Text)
+
+                tree.tvw_projects.SelectedNode = projects(0).Nodes(0).Nodes(0)
+                Assert.Equal({"P1", "N1", "H1"}, {project_tvnode_lbl, nodes_tvnode_lbl, hazopid_tvnode_lbl})
+                Assert.Equal(2, frm_1_open_project_treeview_level)
+                tree.tvw_projects.SelectedNode = projects(1)
+                Assert.Equal({"P2", "", ""}, {project_tvnode_lbl, nodes_tvnode_lbl, hazopid_tvnode_lbl})
+                Assert.Equal(0, frm_1_open_project_treeview_level)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub status_check_lets_a_logged_in_users_screen_open()
+        signed_in()
+        Dim shown As List(Of String) = run(Sub()
+                                               forms.frm_project_add.MdiParent = forms.hazop_main
+                                               forms.frm_project_add.Show()
+                                               Assert.True(open_form(Of frm_project_add)().Visible)
+                                           End Sub)
+        Assert.Empty(shown)
+    End Sub
+End Class
