@@ -21,7 +21,6 @@ Public Class frm_project_details
 
         Me.BackColor = Color.White
 
-        Me.AutoSize = True
         Me.AutoSizeMode = False
         Me.WindowState = FormWindowState.Maximized
 

@@ -22,18 +22,143 @@ Partial Class hazop_main
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.mns_main = New System.Windows.Forms.MenuStrip()
+        Me.mnu_project = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_project_add = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_project_details = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_project_details_edit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_node = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_node_add = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_node_details = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_node_details_edit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_node_delete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_hazopid = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_hazopid_add = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_hazopid_details = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_hazopid_details_edit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_hazopid_delete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_hazopid_copy_revise = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mns_main.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'mns_main
+        '
+        Me.mns_main.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu_project, Me.mnu_node, Me.mnu_hazopid})
+        Me.mns_main.Location = New System.Drawing.Point(0, 0)
+        Me.mns_main.Name = "mns_main"
+        Me.mns_main.Size = New System.Drawing.Size(1300, 24)
+        Me.mns_main.TabIndex = 0
+        '
+        'mnu_project
+        '
+        Me.mnu_project.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu_project_add, Me.mnu_project_details, Me.mnu_project_details_edit})
+        Me.mnu_project.Name = "mnu_project"
+        Me.mnu_project.Text = "Project"
+        '
+        'mnu_project_add
+        '
+        Me.mnu_project_add.Name = "mnu_project_add"
+        Me.mnu_project_add.Text = "Create"
+        '
+        'mnu_project_details
+        '
+        Me.mnu_project_details.Name = "mnu_project_details"
+        Me.mnu_project_details.Text = "Details"
+        '
+        'mnu_project_details_edit
+        '
+        Me.mnu_project_details_edit.Name = "mnu_project_details_edit"
+        Me.mnu_project_details_edit.Text = "Edit"
+        '
+        'mnu_node
+        '
+        Me.mnu_node.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu_node_add, Me.mnu_node_details, Me.mnu_node_details_edit, Me.mnu_node_delete})
+        Me.mnu_node.Name = "mnu_node"
+        Me.mnu_node.Text = "Node"
+        '
+        'mnu_node_add
+        '
+        Me.mnu_node_add.Name = "mnu_node_add"
+        Me.mnu_node_add.Text = "Add"
+        '
+        'mnu_node_details
+        '
+        Me.mnu_node_details.Name = "mnu_node_details"
+        Me.mnu_node_details.Text = "Details"
+        '
+        'mnu_node_details_edit
+        '
+        Me.mnu_node_details_edit.Name = "mnu_node_details_edit"
+        Me.mnu_node_details_edit.Text = "Edit"
+        '
+        'mnu_node_delete
+        '
+        Me.mnu_node_delete.Name = "mnu_node_delete"
+        Me.mnu_node_delete.Text = "Delete"
+        '
+        'mnu_hazopid
+        '
+        Me.mnu_hazopid.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu_hazopid_add, Me.mnu_hazopid_details, Me.mnu_hazopid_details_edit, Me.mnu_hazopid_delete, Me.mnu_hazopid_copy_revise})
+        Me.mnu_hazopid.Name = "mnu_hazopid"
+        Me.mnu_hazopid.Text = "HazopID"
+        '
+        'mnu_hazopid_add
+        '
+        Me.mnu_hazopid_add.Name = "mnu_hazopid_add"
+        Me.mnu_hazopid_add.Text = "Add"
+        '
+        'mnu_hazopid_details
+        '
+        Me.mnu_hazopid_details.Name = "mnu_hazopid_details"
+        Me.mnu_hazopid_details.Text = "Details"
+        '
+        'mnu_hazopid_details_edit
+        '
+        Me.mnu_hazopid_details_edit.Name = "mnu_hazopid_details_edit"
+        Me.mnu_hazopid_details_edit.Text = "Edit"
+        '
+        'mnu_hazopid_delete
+        '
+        Me.mnu_hazopid_delete.Name = "mnu_hazopid_delete"
+        Me.mnu_hazopid_delete.Text = "Delete"
+        '
+        'mnu_hazopid_copy_revise
+        '
+        Me.mnu_hazopid_copy_revise.Name = "mnu_hazopid_copy_revise"
+        Me.mnu_hazopid_copy_revise.Text = "Copy - Revise"
         '
         'hazop_main
         '
         Me.ClientSize = New System.Drawing.Size(1300, 700)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
+        Me.Controls.Add(Me.mns_main)
         Me.IsMdiContainer = True
+        Me.MainMenuStrip = Me.mns_main
         Me.Name = "hazop_main"
         Me.Text = "Hazop Software"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.mns_main.ResumeLayout(False)
+        Me.mns_main.PerformLayout()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
+
+    Friend WithEvents mns_main As MenuStrip
+    Friend WithEvents mnu_project As ToolStripMenuItem
+    Friend WithEvents mnu_project_add As ToolStripMenuItem
+    Friend WithEvents mnu_project_details As ToolStripMenuItem
+    Friend WithEvents mnu_project_details_edit As ToolStripMenuItem
+    Friend WithEvents mnu_node As ToolStripMenuItem
+    Friend WithEvents mnu_node_add As ToolStripMenuItem
+    Friend WithEvents mnu_node_details As ToolStripMenuItem
+    Friend WithEvents mnu_node_details_edit As ToolStripMenuItem
+    Friend WithEvents mnu_node_delete As ToolStripMenuItem
+    Friend WithEvents mnu_hazopid As ToolStripMenuItem
+    Friend WithEvents mnu_hazopid_add As ToolStripMenuItem
+    Friend WithEvents mnu_hazopid_details As ToolStripMenuItem
+    Friend WithEvents mnu_hazopid_details_edit As ToolStripMenuItem
+    Friend WithEvents mnu_hazopid_delete As ToolStripMenuItem
+    Friend WithEvents mnu_hazopid_copy_revise As ToolStripMenuItem
 
 End Class

@@ -32,6 +32,7 @@ Module harness
             ready.WaitOne()
         End If
         messages.Clear()
+        Dim failure As Exception = Nothing
         invoker.Invoke(Sub()
                            Dim answer As New Windows.Forms.Timer With {.Interval = 50}
                            AddHandler answer.Tick, AddressOf answer_message_boxes
@@ -39,10 +40,13 @@ Module harness
                            Try
                                steps()
                                Application.DoEvents()
+                           Catch ex As Exception
+                               failure = ex
                            Finally
                                answer.Dispose()
                            End Try
                        End Sub)
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Return New List(Of String)(messages)
     End Function
 
@@ -108,6 +112,26 @@ Module harness
             Return quatalin.My.MyProject.Forms
         End Get
     End Property
+
+    ''' <summary>Selects the entry of this path in the shown tree, as a user's click does.</summary>
+    Public Sub pick(ParamArray path() As String)
+        Dim entries As TreeNodeCollection = forms.frm_1_open_project.tvw_projects.Nodes
+        Dim entry As TreeNode = Nothing
+        For Each name As String In path
+            entry = entries.Find(name, False)(0)
+            entries = entry.Nodes
+        Next
+        forms.frm_1_open_project.tvw_projects.SelectedNode = entry
+    End Sub
+
+    ''' <summary>The names shown in the tree under this path.</summary>
+    Public Function tree_under(ParamArray path() As String) As String()
+        Dim entries As TreeNodeCollection = forms.frm_1_open_project.tvw_projects.Nodes
+        For Each name As String In path
+            entries = entries.Find(name, False)(0).Nodes
+        Next
+        Return entries.Cast(Of TreeNode).Select(Function(entry) entry.Text).ToArray()
+    End Function
 
     ''' <summary>The open form of this type, or Nothing.</summary>
     Public Function open_form(Of T As Form)() As T
