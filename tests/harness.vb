@@ -113,6 +113,34 @@ Module harness
         End Get
     End Property
 
+    ''' <summary>
+    ''' Adds, as the program's screens save them, the user's project P1 with its node N1, the
+    ''' node's HazopID H1 and an action of H1, then shows the tree anew as a screen's return does.
+    ''' </summary>
+    Public Sub add_study_rows()
+        sql("INSERT INTO table2 (Project_Name, Project_Description, Project_Plant_Name, Project_Plant_Location, Project_Team_members, " &
+            "Project_Start_date, Project_Completion_date, Project_client_name, Project_Client_location, Project_remarks_1, Project_remarks_2, user_email_address) " &
+            "VALUES ('P1', 'Desc', 'Plant', 'Site', 'Team', '2026/01/05', '2026/03/31', 'Client', 'City', 'R1', 'R2', @p0)", user)
+        sql("INSERT INTO table3 (Node_Name, Node_Description, Node_Design_Intent, Node_Team_Members, Node_Start_date, Node_Completion_date, " &
+            "Node_Project_Name, Node_dwg_and_doc, Node_remarks_1, Node_remarks_2, user_email_address) " &
+            "VALUES ('N1', 'Node desc', 'Intent', 'Node team', '2026/01/10', '2026/02/20', 'P1', 'DWG-1', 'NR1', 'NR2', @p0)", user)
+        sql("INSERT INTO table4 (Hazop_ID_name, Classification_hazop, Description_hazop, Drawing_hazop, Team_members_hazop, review_date_hazop, " &
+            "guide_word_hazop, parameter_hazop, deviation_hazop, cause_hazop, consequence_hazop, present_control_hazop, comment_hazop, risk_hazop, " &
+            "sil_hazop, lop_hazop, Hazop_Project_Name, Hazop_Node_Name, Hazop_remarks_1, Hazop_remarks_2, Hazop_risk_freq_personnel, " &
+            "Hazop_risk_severity_personnel, Hazop_risk_ranking_personnel, Hazop_risk_freq_assets, Hazop_risk_severity_assets, Hazop_risk_ranking_assets, " &
+            "Hazop_risk_freq_env, Hazop_risk_severity_env, Hazop_risk_ranking_env, Hazop_item_identification, user_email_address, guideword_parameter) " &
+            "VALUES ('H1', 'Line', 'H desc', 'DWG-2', 'H team', '2026/05/06', 'High', 'Pressure', 'Dev', 'Cause', 'Cons', 'Control', 'Comment', " &
+            "'Risk', 'SIL2', 'LOP1', 'P1', 'N1', 'HR1', 'HR2', 'Likely', 'Major', 'High', 'Rare', 'Minor', 'Low', 'Possible', 'Moderate', " &
+            "'Critical', 'Item', @p0, 'High Pressure')", user)
+        sql("INSERT INTO table5 (Action_Project_Name, Action_Node_Name, Action_HazopID_Name, user_email_address) VALUES ('P1', 'N1', 'H1', @p0)", user)
+        sql("INSERT INTO table1 (user_email_address, Project_Name, Node_Name, Hazop_ID_Name) VALUES (@p0, 'P1', NULL, NULL), (@p0, 'P1', 'N1', NULL), (@p0, 'P1', 'N1', 'H1')", user)
+        run(Sub()
+                forms.frm_1_open_project.Close()
+                forms.frm_1_open_project.MdiParent = forms.hazop_main
+                forms.frm_1_open_project.Show()
+            End Sub)
+    End Sub
+
     ''' <summary>Selects the entry of this path in the shown tree, as a user's click does.</summary>
     Public Sub pick(ParamArray path() As String)
         Dim entries As TreeNodeCollection = forms.frm_1_open_project.tvw_projects.Nodes

@@ -3,13 +3,6 @@ Imports quatalin
 ''' <summary>The project screens, opened from the main window's Project menu.</summary>
 Public Class project_tests
 
-    Private Sub add_project_rows()
-        sql("INSERT INTO table2 (Project_Name, Project_Description, Project_Plant_Name, Project_Plant_Location, Project_Team_members, " &
-            "Project_Start_date, Project_Completion_date, Project_client_name, Project_Client_location, Project_remarks_1, Project_remarks_2, user_email_address) " &
-            "VALUES ('P1', 'Desc', 'Plant', 'Site', 'Team', '2026/01/05', '2026/03/31', 'Client', 'City', 'R1', 'R2', @p0)", user)
-        sql("INSERT INTO table1 (user_email_address, Project_Name) VALUES (@p0, 'P1')", user)
-    End Sub
-
     Private Function add_project(name As String) As List(Of String)
         Return run(Sub()
                        forms.hazop_main.mnu_project_add.PerformClick()
@@ -47,7 +40,7 @@ Public Class project_tests
                                                screen.Button2.PerformClick()
                                            End Sub)
         Assert.Equal({title & ": Only Characheters, numbers and underscore allowed"}, shown)
-        add_project_rows()
+        add_study_rows()
         Assert.Equal({title & ": Project Name Already Exist"}, add_project("P1"))
         Assert.Equal(1, sql("SELECT * FROM table2").Rows.Count)
     End Sub
@@ -55,11 +48,8 @@ Public Class project_tests
     <Fact>
     Public Sub project_details_shows_every_field()
         signed_in()
-        add_project_rows()
+        add_study_rows()
         run(Sub()
-                forms.frm_1_open_project.Close()
-                forms.frm_1_open_project.MdiParent = forms.hazop_main
-                forms.frm_1_open_project.Show()
                 pick("P1")
                 forms.hazop_main.mnu_project_details.PerformClick()
                 Dim screen As frm_project_details = open_form(Of frm_project_details)()
@@ -73,11 +63,8 @@ Public Class project_tests
     <Fact>
     Public Sub project_edit_saves_the_changes_and_keeps_the_name()
         signed_in()
-        add_project_rows()
+        add_study_rows()
         Dim shown As List(Of String) = run(Sub()
-                                               forms.frm_1_open_project.Close()
-                                               forms.frm_1_open_project.MdiParent = forms.hazop_main
-                                               forms.frm_1_open_project.Show()
                                                pick("P1")
                                                forms.hazop_main.mnu_project_details_edit.PerformClick()
                                                Dim screen As frm_project_details_edit = open_form(Of frm_project_details_edit)()
