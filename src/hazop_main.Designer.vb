@@ -38,12 +38,28 @@ Partial Class hazop_main
         Me.mnu_hazopid_details_edit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnu_hazopid_delete = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnu_hazopid_copy_revise = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_analytics = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_guideword = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_parameter = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_guideword_parameter = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_before_recom_like = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_before_recom_cons = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_before_recom_rr = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_after_recom_like = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_after_recom_cons = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_after_recom_rr = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_after_consequence_like = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_after_consequence_cons = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_after_consequence_rr = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_priority = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_graph_output_status = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_analytics_single_criteria_actionid = New System.Windows.Forms.ToolStripMenuItem()
         Me.mns_main.SuspendLayout()
         Me.SuspendLayout()
         '
         'mns_main
         '
-        Me.mns_main.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu_project, Me.mnu_node, Me.mnu_hazopid})
+        Me.mns_main.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu_project, Me.mnu_node, Me.mnu_hazopid, Me.mnu_analytics})
         Me.mns_main.Location = New System.Drawing.Point(0, 0)
         Me.mns_main.Name = "mns_main"
         Me.mns_main.Size = New System.Drawing.Size(1300, 24)
@@ -127,6 +143,87 @@ Partial Class hazop_main
         Me.mnu_hazopid_copy_revise.Name = "mnu_hazopid_copy_revise"
         Me.mnu_hazopid_copy_revise.Text = "Copy - Revise"
         '
+        'mnu_analytics
+        '
+        Me.mnu_analytics.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu_graph_output_guideword, Me.mnu_graph_output_parameter, Me.mnu_graph_output_guideword_parameter, Me.mnu_graph_output_before_recom_like, Me.mnu_graph_output_before_recom_cons, Me.mnu_graph_output_before_recom_rr, Me.mnu_graph_output_after_recom_like, Me.mnu_graph_output_after_recom_cons, Me.mnu_graph_output_after_recom_rr, Me.mnu_graph_output_after_consequence_like, Me.mnu_graph_output_after_consequence_cons, Me.mnu_graph_output_after_consequence_rr, Me.mnu_graph_output_priority, Me.mnu_graph_output_status, Me.mnu_analytics_single_criteria_actionid})
+        Me.mnu_analytics.Name = "mnu_analytics"
+        Me.mnu_analytics.Text = "Analytics"
+        '
+        'mnu_graph_output_guideword
+        '
+        Me.mnu_graph_output_guideword.Name = "mnu_graph_output_guideword"
+        Me.mnu_graph_output_guideword.Text = "HazopID Guideword"
+        '
+        'mnu_graph_output_parameter
+        '
+        Me.mnu_graph_output_parameter.Name = "mnu_graph_output_parameter"
+        Me.mnu_graph_output_parameter.Text = "HazopID Paramter"
+        '
+        'mnu_graph_output_guideword_parameter
+        '
+        Me.mnu_graph_output_guideword_parameter.Name = "mnu_graph_output_guideword_parameter"
+        Me.mnu_graph_output_guideword_parameter.Text = "HazopID Guideword + Paramter"
+        '
+        'mnu_graph_output_before_recom_like
+        '
+        Me.mnu_graph_output_before_recom_like.Name = "mnu_graph_output_before_recom_like"
+        Me.mnu_graph_output_before_recom_like.Text = "Risk Analysis - Before Recommendation Implementation - Likelihood"
+        '
+        'mnu_graph_output_before_recom_cons
+        '
+        Me.mnu_graph_output_before_recom_cons.Name = "mnu_graph_output_before_recom_cons"
+        Me.mnu_graph_output_before_recom_cons.Text = "Risk Analysis - Before Recommendation Implementation - Consequence"
+        '
+        'mnu_graph_output_before_recom_rr
+        '
+        Me.mnu_graph_output_before_recom_rr.Name = "mnu_graph_output_before_recom_rr"
+        Me.mnu_graph_output_before_recom_rr.Text = "Risk Analysis - Before Recommendation Implementation - Risk Ranking"
+        '
+        'mnu_graph_output_after_recom_like
+        '
+        Me.mnu_graph_output_after_recom_like.Name = "mnu_graph_output_after_recom_like"
+        Me.mnu_graph_output_after_recom_like.Text = "Risk Analysis - After Recommendation Implementation - Likelihood"
+        '
+        'mnu_graph_output_after_recom_cons
+        '
+        Me.mnu_graph_output_after_recom_cons.Name = "mnu_graph_output_after_recom_cons"
+        Me.mnu_graph_output_after_recom_cons.Text = "Risk Analysis - After Recommendation Implementation - Consequence"
+        '
+        'mnu_graph_output_after_recom_rr
+        '
+        Me.mnu_graph_output_after_recom_rr.Name = "mnu_graph_output_after_recom_rr"
+        Me.mnu_graph_output_after_recom_rr.Text = "Risk Analysis - After Recommendation Implementation - Risk Ranking"
+        '
+        'mnu_graph_output_after_consequence_like
+        '
+        Me.mnu_graph_output_after_consequence_like.Name = "mnu_graph_output_after_consequence_like"
+        Me.mnu_graph_output_after_consequence_like.Text = "Risk Analysis - After Consequence - Likelihood"
+        '
+        'mnu_graph_output_after_consequence_cons
+        '
+        Me.mnu_graph_output_after_consequence_cons.Name = "mnu_graph_output_after_consequence_cons"
+        Me.mnu_graph_output_after_consequence_cons.Text = "Risk Analysis - After Consequence - Consequence"
+        '
+        'mnu_graph_output_after_consequence_rr
+        '
+        Me.mnu_graph_output_after_consequence_rr.Name = "mnu_graph_output_after_consequence_rr"
+        Me.mnu_graph_output_after_consequence_rr.Text = "Risk Analysis - After Consequence - Risk Ranking"
+        '
+        'mnu_graph_output_priority
+        '
+        Me.mnu_graph_output_priority.Name = "mnu_graph_output_priority"
+        Me.mnu_graph_output_priority.Text = "ActionID - Priority"
+        '
+        'mnu_graph_output_status
+        '
+        Me.mnu_graph_output_status.Name = "mnu_graph_output_status"
+        Me.mnu_graph_output_status.Text = "ActionID - Status"
+        '
+        'mnu_analytics_single_criteria_actionid
+        '
+        Me.mnu_analytics_single_criteria_actionid.Name = "mnu_analytics_single_criteria_actionid"
+        Me.mnu_analytics_single_criteria_actionid.Text = "Single Criteria"
+        '
         'hazop_main
         '
         Me.ClientSize = New System.Drawing.Size(1300, 700)
@@ -161,4 +258,20 @@ Partial Class hazop_main
     Friend WithEvents mnu_hazopid_delete As ToolStripMenuItem
     Friend WithEvents mnu_hazopid_copy_revise As ToolStripMenuItem
 
+    Friend WithEvents mnu_analytics As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_guideword As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_parameter As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_guideword_parameter As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_before_recom_like As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_before_recom_cons As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_before_recom_rr As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_after_recom_like As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_after_recom_cons As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_after_recom_rr As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_after_consequence_like As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_after_consequence_cons As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_after_consequence_rr As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_priority As ToolStripMenuItem
+    Friend WithEvents mnu_graph_output_status As ToolStripMenuItem
+    Friend WithEvents mnu_analytics_single_criteria_actionid As ToolStripMenuItem
 End Class

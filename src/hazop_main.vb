@@ -69,4 +69,64 @@ Public Class hazop_main
         open_screen(Function() frm_hazopid_copy_revise, 2)
     End Sub
 
+    Private Sub mnu_graph_output_guideword_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_guideword.Click
+        open_screen(Function() frm_graph_output_guideword, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_parameter_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_parameter.Click
+        open_screen(Function() frm_graph_output_parameter, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_guideword_parameter_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_guideword_parameter.Click
+        open_screen(Function() frm_graph_output_guideword_parameter, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_before_recom_like_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_before_recom_like.Click
+        open_screen(Function() frm_graph_output_before_recom_like, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_before_recom_cons_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_before_recom_cons.Click
+        open_screen(Function() frm_graph_output_before_recom_cons, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_before_recom_rr_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_before_recom_rr.Click
+        open_screen(Function() frm_graph_output_before_recom_rr, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_after_recom_like_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_after_recom_like.Click
+        open_screen(Function() frm_graph_output_after_recom_like, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_after_recom_cons_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_after_recom_cons.Click
+        open_screen(Function() frm_graph_output_after_recom_cons, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_after_recom_rr_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_after_recom_rr.Click
+        open_screen(Function() frm_graph_output_after_recom_rr, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_after_consequence_like_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_after_consequence_like.Click
+        open_screen(Function() frm_graph_output_after_consequence_like, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_after_consequence_cons_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_after_consequence_cons.Click
+        open_screen(Function() frm_graph_output_after_consequence_cons, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_after_consequence_rr_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_after_consequence_rr.Click
+        open_screen(Function() frm_graph_output_after_consequence_rr, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_priority_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_priority.Click
+        open_screen(Function() frm_graph_output_priority, 0)
+    End Sub
+
+    Private Sub mnu_graph_output_status_Click(sender As Object, e As EventArgs) Handles mnu_graph_output_status.Click
+        open_screen(Function() frm_graph_output_status, 0)
+    End Sub
+
+    Private Sub mnu_analytics_single_criteria_actionid_Click(sender As Object, e As EventArgs) Handles mnu_analytics_single_criteria_actionid.Click
+        open_screen(Function() frm_analytics_single_criteria_actionid, 0)
+    End Sub
+
 End Class

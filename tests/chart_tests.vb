@@ -1,0 +1,94 @@
+Imports System.Drawing
+Imports quatalin
+
+''' <summary>The pie charts and the ActionID analytics, opened from the main window's Analytics menu.</summary>
+Public Class chart_tests
+
+    ''' <summary>
+    ''' Gives every charted column of table4 and table5 the value A in two of P1's rows and B in
+    ''' a third, and A in a row of another project and in a row of another user, then selects P1.
+    ''' </summary>
+    Private Sub add_chart_rows()
+        signed_in()
+        Dim hazop_columns As String = "guide_word_hazop, parameter_hazop, guideword_parameter, Hazop_risk_freq_assets, Hazop_risk_severity_assets, " &
+            "Hazop_risk_ranking_assets, Hazop_risk_freq_env, Hazop_risk_severity_env, Hazop_risk_ranking_env, Hazop_risk_freq_personnel, " &
+            "Hazop_risk_severity_personnel, Hazop_risk_ranking_personnel"
+        Dim action_columns As String = "action_assigned_discipline, action_priority, Status_Action"
+        For Each row As String() In {({user, "P1", "A"}), ({user, "P1", "A"}), ({user, "P1", "B"}), ({user, "P2", "A"}), ({"other@example.com", "P1", "A"})}
+            sql("INSERT INTO table4 (user_email_address, Hazop_Project_Name, " & hazop_columns & ") VALUES (@p0, @p1" & String.Concat(Enumerable.Repeat(", @p2", 12)) & ")", row)
+            sql("INSERT INTO table5 (user_email_address, Action_Project_Name, " & action_columns & ") VALUES (@p0, @p1, @p2, @p2, @p2)", row)
+        Next
+        sql("INSERT INTO table1 (user_email_address, Project_Name) VALUES (@p0, 'P1'), (@p0, 'P2')", user)
+        run(Sub()
+                forms.frm_1_open_project.Close()
+                forms.frm_1_open_project.MdiParent = forms.hazop_main
+                forms.frm_1_open_project.Show()
+                pick("P1")
+            End Sub)
+    End Sub
+
+    ''' <summary>The grid's rows as "count value", and whether the first legend square is drawn red.</summary>
+    Private Function chart_of(screen As Form, grid As DataGridView) As String()
+        Dim pixel As New Bitmap(1, 1)
+        Using copy As Graphics = Graphics.FromImage(pixel)
+            copy.CopyFromScreen(screen.PointToScreen(New Point(460, 140)), Point.Empty, New Size(1, 1))
+        End Using
+        Dim rows As IEnumerable(Of String) = grid.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells(0).Value) & " " & CStr(row.Cells(1).Value))
+        Return rows.Concat({"legend " & (pixel.GetPixel(0, 0).ToArgb() = Color.Red.ToArgb())}).ToArray()
+    End Function
+
+    <Theory>
+    <InlineData("mnu_graph_output_guideword")>
+    <InlineData("mnu_graph_output_parameter")>
+    <InlineData("mnu_graph_output_guideword_parameter")>
+    <InlineData("mnu_graph_output_before_recom_like")>
+    <InlineData("mnu_graph_output_before_recom_cons")>
+    <InlineData("mnu_graph_output_before_recom_rr")>
+    <InlineData("mnu_graph_output_after_recom_like")>
+    <InlineData("mnu_graph_output_after_recom_cons")>
+    <InlineData("mnu_graph_output_after_recom_rr")>
+    <InlineData("mnu_graph_output_after_consequence_like")>
+    <InlineData("mnu_graph_output_after_consequence_cons")>
+    <InlineData("mnu_graph_output_after_consequence_rr")>
+    <InlineData("mnu_graph_output_priority")>
+    <InlineData("mnu_graph_output_status")>
+    Public Sub chart_counts_the_selected_projects_rows_by_value(command As String)
+        add_chart_rows()
+        Dim shown As List(Of String) = run(Sub()
+                                               forms.hazop_main.mnu_analytics.DropDownItems(command).PerformClick()
+                                               Dim screen As Form = forms.hazop_main.ActiveMdiChild
+                                               Assert.Equal("frm_" & command.Substring(4), screen.Name)
+                                               Dim generate As Button = screen.Controls.Find("Button1", True)(0)
+                                               generate.PerformClick()
+                                               Assert.Equal({"2 A", "1 B", "legend True"}, chart_of(screen, screen.Controls.Find("DataGridView2", True)(0)))
+                                           End Sub)
+        Assert.Empty(shown)
+    End Sub
+
+    <Fact>
+    Public Sub single_criteria_analytics_counts_each_choice_and_asks_for_one()
+        add_chart_rows()
+        Dim shown As List(Of String) = run(Sub()
+                                               forms.hazop_main.mnu_analytics_single_criteria_actionid.PerformClick()
+                                               Dim screen As frm_analytics_single_criteria_actionid = open_form(Of frm_analytics_single_criteria_actionid)()
+                                               screen.btn_generate.PerformClick()
+                                               For Each choice As Integer In {0, 1, 2}
+                                                   screen.ComboBox1.SelectedIndex = choice
+                                                   screen.btn_generate.PerformClick()
+                                                   Assert.Equal({"2 A", "1 B", "legend True"}, chart_of(screen, screen.DataGridView2))
+                                               Next
+                                               Assert.Equal("ActionID - Status", screen.DataGridView2.Columns(1).HeaderText)
+                                           End Sub)
+        Assert.Equal(": Select an Item first from DropDown", shown.Single().Substring(shown.Single().IndexOf(":"c)))
+    End Sub
+
+    <Fact>
+    Public Sub a_chart_without_a_selected_project_says_so_and_opens_nothing()
+        signed_in()
+        Dim shown As List(Of String) = run(Sub()
+                                               forms.hazop_main.mnu_graph_output_status.PerformClick()
+                                               Assert.Equal({"frm_1_open_project"}, forms.hazop_main.MdiChildren.Select(Function(child) child.Name))
+                                           End Sub)
+        Assert.Equal({title & ": Select Project first"}, shown)
+    End Sub
+End Class
