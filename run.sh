@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
-# Starts what the program needs on this machine (MariaDB with the schema loaded, and Xvfb when
-# there is no display), then:
+# Starts what the program needs on this machine (MariaDB with the schema loaded, the stand-in
+# mail server, and Xvfb when there is no display), then:
 #   bash run.sh test    builds the program and runs its tests
 #   bash run.sh start   builds the program and starts it at its login window
 set -euo pipefail
@@ -8,6 +8,7 @@ cd "$(dirname "$0")"
 
 service mariadb start >/dev/null 2>&1 || service mariadb status >/dev/null
 mariadb < src/schema.sql
+bash stubs/mail_server.sh
 
 if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:99
