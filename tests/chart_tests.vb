@@ -20,9 +20,7 @@ Public Class chart_tests
         Next
         sql("INSERT INTO table1 (user_email_address, Project_Name) VALUES (@p0, 'P1'), (@p0, 'P2')", user)
         run(Sub()
-                forms.frm_1_open_project.Close()
-                forms.frm_1_open_project.MdiParent = forms.hazop_main
-                forms.frm_1_open_project.Show()
+                show_tree_anew()
                 pick("P1")
             End Sub)
     End Sub

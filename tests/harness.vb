@@ -134,30 +134,35 @@ Module harness
             "'Critical', 'Item', @p0, 'High Pressure')", user)
         sql("INSERT INTO table5 (Action_Project_Name, Action_Node_Name, Action_HazopID_Name, user_email_address) VALUES ('P1', 'N1', 'H1', @p0)", user)
         sql("INSERT INTO table1 (user_email_address, Project_Name, Node_Name, Hazop_ID_Name) VALUES (@p0, 'P1', NULL, NULL), (@p0, 'P1', 'N1', NULL), (@p0, 'P1', 'N1', 'H1')", user)
-        run(Sub()
-                forms.frm_1_open_project.Close()
-                forms.frm_1_open_project.MdiParent = forms.hazop_main
-                forms.frm_1_open_project.Show()
-            End Sub)
+        run(AddressOf show_tree_anew)
     End Sub
 
-    ''' <summary>Selects the entry of this path in the shown tree, as a user's click does.</summary>
-    Public Sub pick(ParamArray path() As String)
-        Dim entries As TreeNodeCollection = forms.frm_1_open_project.tvw_projects.Nodes
+    ''' <summary>Closes the tree and shows a new one, as each screen's return does.</summary>
+    Public Sub show_tree_anew()
+        forms.frm_1_open_project.Close()
+        forms.frm_1_open_project.MdiParent = forms.hazop_main
+        forms.frm_1_open_project.Show()
+    End Sub
+
+    ''' <summary>The entry of this path in the shown tree.</summary>
+    Private Function tree_entry(path() As String) As TreeNode
         Dim entry As TreeNode = Nothing
+        Dim entries As TreeNodeCollection = forms.frm_1_open_project.tvw_projects.Nodes
         For Each name As String In path
             entry = entries.Find(name, False)(0)
             entries = entry.Nodes
         Next
-        forms.frm_1_open_project.tvw_projects.SelectedNode = entry
+        Return entry
+    End Function
+
+    ''' <summary>Selects the entry of this path in the shown tree, as a user's click does.</summary>
+    Public Sub pick(ParamArray path() As String)
+        forms.frm_1_open_project.tvw_projects.SelectedNode = tree_entry(path)
     End Sub
 
     ''' <summary>The names shown in the tree under this path.</summary>
     Public Function tree_under(ParamArray path() As String) As String()
-        Dim entries As TreeNodeCollection = forms.frm_1_open_project.tvw_projects.Nodes
-        For Each name As String In path
-            entries = entries.Find(name, False)(0).Nodes
-        Next
+        Dim entries As TreeNodeCollection = If(path.Length = 0, forms.frm_1_open_project.tvw_projects.Nodes, tree_entry(path).Nodes)
         Return entries.Cast(Of TreeNode).Select(Function(entry) entry.Text).ToArray()
     End Function
 

@@ -10,18 +10,15 @@ Public Class main_window_tests
             "(@p0, 'P1', NULL, NULL), (@p0, 'P1', 'N1', NULL), (@p0, 'P1', 'N1', 'H1'), (@p0, 'P1', 'N2', NULL), " &
             "(@p0, 'P2', NULL, NULL), ('other@example.com', 'P3', NULL, NULL)", user)
         run(Sub()
-                forms.frm_1_open_project.Close()
-                Dim tree As New frm_1_open_project With {.MdiParent = forms.hazop_main}
-                tree.Show()
-                Dim projects As TreeNodeCollection = tree.tvw_projects.Nodes
-                Assert.Equal({"P1", "P2"}, projects.Cast(Of TreeNode).Select(Function(entry) entry.Text))
-                Assert.Equal({"N1", "N2"}, projects(0).Nodes.Cast(Of TreeNode).Select(Function(entry) entry.Text))
-                Assert.Equal("H1", projects(0).Nodes(0).Nodes(0).Text)
+                show_tree_anew()
+                Assert.Equal({"P1", "P2"}, tree_under())
+                Assert.Equal({"N1", "N2"}, tree_under("P1"))
+                Assert.Equal({"H1"}, tree_under("P1", "N1"))
 
-                tree.tvw_projects.SelectedNode = projects(0).Nodes(0).Nodes(0)
+                pick("P1", "N1", "H1")
                 Assert.Equal({"P1", "N1", "H1"}, {project_tvnode_lbl, nodes_tvnode_lbl, hazopid_tvnode_lbl})
                 Assert.Equal(2, frm_1_open_project_treeview_level)
-                tree.tvw_projects.SelectedNode = projects(1)
+                pick("P2")
                 Assert.Equal({"P2", "", ""}, {project_tvnode_lbl, nodes_tvnode_lbl, hazopid_tvnode_lbl})
                 Assert.Equal(0, frm_1_open_project_treeview_level)
             End Sub)
