@@ -12,7 +12,11 @@ bash stubs/mail_server.sh
 
 if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:99
-  [ -e /tmp/.X11-unix/X99 ] || { Xvfb :99 -screen 0 1400x900x24 >/dev/null 2>&1 & sleep 2; }
+  if ! kill -0 $(cat /tmp/.X99-lock 2>/dev/null) 2>/dev/null; then
+    rm -f /tmp/.X99-lock /tmp/.X11-unix/X99
+    Xvfb :99 -screen 0 1400x900x24 >/dev/null 2>&1 &
+    sleep 2
+  fi
 fi
 
 case "${1:-}" in
