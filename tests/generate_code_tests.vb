@@ -31,15 +31,7 @@ Public Class generate_code_tests
         Assert.Matches("(?m)^To: " & Regex.Escape(user), mail)
         Assert.Equal(code, Regex.Match(mail, "([0-9]{6})\s*$").Groups(1).Value)
 
-        Dim shown As List(Of String) = run(Sub()
-                                               Dim login As New frm_login()
-                                               login.Show()
-                                               login.tbx_email_address.Text = user
-                                               login.tbx_session_code.Text = session
-                                               login.tbx_verification_code.Text = code
-                                               login.btn_log_in.PerformClick()
-                                           End Sub)
-        Assert.Contains("wininet", shown.Single())
+        Assert.Contains("wininet", log_in(user, session, code).Single())
     End Sub
 
     <Fact>

@@ -106,6 +106,18 @@ Module harness
             End Sub)
     End Sub
 
+    ''' <summary>Fills frm_login's three fields and clicks Log In.</summary>
+    Public Function log_in(email As String, session_code As String, verification_code As String) As List(Of String)
+        Return run(Sub()
+                       Dim login As New quatalin.frm_login()
+                       login.Show()
+                       login.tbx_email_address.Text = email
+                       login.tbx_session_code.Text = session_code
+                       login.tbx_verification_code.Text = verification_code
+                       login.btn_log_in.PerformClick()
+                   End Sub)
+    End Function
+
     ''' <summary>The program's default form instances, as its own code reaches them.</summary>
     Public ReadOnly Property forms As quatalin.My.MyProject.MyForms
         Get

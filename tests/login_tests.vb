@@ -3,17 +3,6 @@ Imports quatalin
 ''' <summary>frm_login's checks, up to the licence check that stops every login here.</summary>
 Public Class login_tests
 
-    Private Function log_in(email As String, session_code As String, verification_code As String) As List(Of String)
-        Return run(Sub()
-                       Dim login As New frm_login()
-                       login.Show()
-                       login.tbx_email_address.Text = email
-                       login.tbx_session_code.Text = session_code
-                       login.tbx_verification_code.Text = verification_code
-                       login.btn_log_in.PerformClick()
-                   End Sub)
-    End Function
-
     <Fact>
     Public Sub empty_fields_are_asked_for_in_turn()
         new_database("123456")
