@@ -43,9 +43,11 @@ Public Class frm_analytics_single_criteria_actionid
         Next
 
 
-        ' The chart is drawn straight onto the form surface outside Paint, so any repaint such as
-        ' Me.Refresh() wipes it.
-        Using g As Graphics = Me.CreateGraphics
+        ' The chart is drawn on the form's background image, so a repaint such as Me.Refresh()
+        ' keeps it.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
 
             DrawPieChart(FinalArr, g, New Point(200, 140), New Size(150, 150))
         End Using
@@ -67,6 +69,7 @@ Public Class frm_analytics_single_criteria_actionid
         For i As Integer = 0 To Arr.Count - 1
             TotalSum = TotalSum + PiePercents(i)
         Next
+        If TotalSum = 0 Then Exit Sub
 
         Dim TunutaPercent As Double = 0
 
@@ -75,7 +78,7 @@ Public Class frm_analytics_single_criteria_actionid
         Next
 
 
-        Dim SumFormer As Integer = 0
+        Dim SumFormer As Double = 0
         Dim RectanglePlace As Integer = 130
 
         'Initialize Color Array
@@ -96,7 +99,7 @@ Public Class frm_analytics_single_criteria_actionid
 
         For i As Integer = 0 To Arr.Count - 1
 
-            Using myBrushes As New System.Drawing.SolidBrush(PieColors(i))
+            Using myBrushes As New System.Drawing.SolidBrush(If(i < 10, PieColors(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New System.Drawing.Font("Arial", 16)
 
                 ' Start angle is the running percentage times 3.6 and sweep is the share of 360.
                 ' For counts 3 and 1 (total 4), slice one starts at 0 and sweeps 270, and slice
@@ -108,7 +111,7 @@ Public Class frm_analytics_single_criteria_actionid
 
                 ' Legend rows begin at y 130 and move down 30 px per slice, with the swatch at x
                 ' 450 and the label at x 500.
-                PieGraphic.DrawString(Arr_1(i), New System.Drawing.Font("Arial", 16), New System.Drawing.SolidBrush(System.Drawing.Color.Black), New Point(500, RectanglePlace))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, RectanglePlace))
 
                 RectanglePlace = RectanglePlace + 30
 
@@ -184,7 +187,7 @@ Public Class frm_analytics_single_criteria_actionid
 
                                 ' Column 0 holds the count and column 1 the value. The loop that
                                 ' fills Arr and Arr_1 reads the cells back by these indexes.
-                                row = New String() {oReader("CountValue"), oReader(Table_5_Field)}
+                                row = New String() {oReader("CountValue"), oReader(Table_5_Field).ToString}
 
                                 DataGridView2.Rows.Add(row)
                                 i = i + 1
@@ -244,7 +247,8 @@ Public Class frm_analytics_single_criteria_actionid
         Next
 
 
-        Using g As Graphics = Me.CreateGraphics
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
 
             DrawPieChart_Clear(FinalArr, g, New Point(200, 140), New Size(150, 150))
         End Using
@@ -266,6 +270,7 @@ Public Class frm_analytics_single_criteria_actionid
         For i As Integer = 0 To Arr.Count - 1
             TotalSum = TotalSum + PiePercents(i)
         Next
+        If TotalSum = 0 Then Exit Sub
 
         Dim TunutaPercent As Double = 0
 
@@ -274,7 +279,7 @@ Public Class frm_analytics_single_criteria_actionid
         Next
 
 
-        Dim SumFormer As Integer = 0
+        Dim SumFormer As Double = 0
         Dim RectanglePlace As Integer = 130
 
         'Initialize Color Array
@@ -294,14 +299,14 @@ Public Class frm_analytics_single_criteria_actionid
 
         For i As Integer = 0 To Arr.Count - 1
 
-            Using myBrushes As New System.Drawing.SolidBrush(PieColors(i))
+            Using myBrushes As New System.Drawing.SolidBrush(If(i < 10, PieColors(i), Color.White)), legend_font As New System.Drawing.Font("Arial", 16)
 
                 PieGraphic.FillPie(myBrushes, New Rectangle(PieLocation, PieSize), CSng(SumFormer * 360 / 100), CSng((CDbl((PiePercents(i)) * 100 / TotalSum) * 360)) / 100)
 
                 ''draw the next band
                 PieGraphic.FillRectangle(myBrushes, 450, RectanglePlace, 20, 20)
 
-                PieGraphic.DrawString(Arr_1(i), New System.Drawing.Font("Arial", 16), New System.Drawing.SolidBrush(System.Drawing.Color.White), New Point(500, RectanglePlace))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.White, New Point(500, RectanglePlace))
 
                 RectanglePlace = RectanglePlace + 30
 

@@ -46,7 +46,9 @@ Public Class frm_graph_output_after_consequence_cons
         Next
 
 
-        Using g As Graphics = Me.CreateGraphics
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
             DrawPieChart(PieData, g, New Point(200, 140), New Size(150, 150))
         End Using
     End Sub
@@ -60,13 +62,14 @@ Public Class frm_graph_output_after_consequence_cons
         For i As Integer = 0 To Arr.Count - 1
             TotalPercent += PiePercents(i)
         Next
+        If TotalPercent = 0 Then Exit Sub
 
         Dim Array As Double = 0
         For i As Integer = 0 To Arr.Count - 1
             Array = CSng((PiePercents(i) * 100) / TotalPercent)
         Next
 
-        Dim x As Integer = 0
+        Dim x As Double = 0
         Dim y As Integer = 130
         Dim colors(10) As Color
 
@@ -85,12 +88,12 @@ Public Class frm_graph_output_after_consequence_cons
         ' Each colour follows row order. Legend swatches sit at x 450 and labels at x 500, 30 px
         ' apart from y 130.
         For i As Integer = 0 To Arr.Count - 1
-            Using b As New SolidBrush(colors(i))
-                ' The start angle comes from x, the running whole-number percentage. For counts 3
+            Using b As New SolidBrush(If(i < 10, colors(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
+                ' The start angle comes from x, the running percentage. For counts 3
                 ' and 1, slice one sweeps 270 degrees and slice two starts at 270.
                 PieGraphic.FillPie(b, New Rectangle(PieLocation, PieSize), x * 360 / 100, CSng(((PiePercents(i) * 100) / TotalPercent) * 360) / 100)
                 PieGraphic.FillRectangle(b, 450, y, 20, 20)
-                PieGraphic.DrawString(Arr_1.Item(i), New Font("Arial", 16), New SolidBrush(System.Drawing.Color.Black), New Point(500, y))
+                PieGraphic.DrawString(Arr_1.Item(i), legend_font, Brushes.Black, New Point(500, y))
                 y = y + 30
             End Using
             x = x + (PiePercents(i) * 100 / TotalPercent)
@@ -117,7 +120,7 @@ Public Class frm_graph_output_after_consequence_cons
                             ' Counts are kept as strings in the grid and parsed back by
                             ' Convert.ToInt32 when charted.
                             count_value = dr("CountValue")
-                            Hazop_risk_severity_personnel = dr("Hazop_risk_severity_personnel")
+                            Hazop_risk_severity_personnel = dr("Hazop_risk_severity_personnel").ToString
                             row = New String() {count_value, Hazop_risk_severity_personnel}
                             Me.DataGridView2.Rows.Add(row)
                             i = i + 1

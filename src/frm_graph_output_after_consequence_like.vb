@@ -34,7 +34,9 @@ Public Class frm_graph_output_after_consequence_like
         For i = 0 To Arr.Count - 1
             myArr(i) = Convert.ToInt32(Arr(i))
         Next
-        Using g As Graphics = Me.CreateGraphics()
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
 
             'Call the Function to Draw the Pie Chart
             DrawPieChart(myArr, g, New Point(200, 140), New System.Drawing.Size(150, 150))
@@ -50,13 +52,14 @@ Public Class frm_graph_output_after_consequence_like
             ' run.
             mcount = mcount + PiePercents(i)
         Next
+        If mcount = 0 Then Exit Sub
         Dim dePer As Double
         dePer = 0
         For i As Integer = 0 To Arr.Count - 1
             dePer = CSng((PiePercents(i) * 100) / mcount)
         Next
 
-        Dim nullPer As Integer = 0
+        Dim nullPer As Double = 0
         ' Legend entries start at y=130 and move down 30 pixels per row.
         Dim legendy As Integer = 130
         ' Slice and legend colours are picked by row position, so a slice and its legend entry
@@ -74,18 +77,17 @@ Public Class frm_graph_output_after_consequence_like
         pieBrush(9) = Drawing.Color.Black
         'Draw each pie representing the percentage
         For i As Integer = 0 To Arr.Count - 1
-            Using variableBrush As New SolidBrush(pieBrush(i))
-                ' Start angle is the running whole-percent total times 3.6, and sweep is this
+            Using variableBrush As New SolidBrush(If(i < 10, pieBrush(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
+                ' Start angle is the running percent total times 3.6, and sweep is this
                 ' row's share of 360 degrees. With counts 3 and 1 (total 4), the first slice
                 ' sweeps 270 from 0 and the second starts at 270 and sweeps 90.
                 PieGraphic.FillPie(variableBrush, New Rectangle(PieLocation, PieSize), nullPer * 360 / 100, CSng(CInt(PiePercents(i) * 100) / mcount * 360) / 100)
                 PieGraphic.FillRectangle(variableBrush, 450, legendy, 20, 20)
-                PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New PointF(500, legendy))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New PointF(500, legendy))
                 legendy = legendy + 30
             End Using
-            ' The running total is rounded to whole percent after each slice, so later start
-            ' angles move in 3.6-degree steps.
-            nullPer = CInt(nullPer + ((CInt(PiePercents(i) * 100) / mcount)))
+            ' The running total is kept unrounded, so each slice starts where the last one ends.
+            nullPer = nullPer + ((CInt(PiePercents(i) * 100) / mcount))
         Next
 
     End Sub
@@ -114,7 +116,7 @@ Public Class frm_graph_output_after_consequence_like
                             Dim val1 As String
                             Dim val2 As String
                             val1 = DR("CountValue")
-                            val2 = DR("Hazop_risk_freq_personnel")
+                            val2 = DR("Hazop_risk_freq_personnel").ToString
                             row1 = New String() {val1, val2}
                             Me.DataGridView2.Rows.Add(row1)
                             rowCount = rowCount + 1

@@ -36,8 +36,10 @@ Public Class frm_graph_output_after_consequence_rr
             array(i) = Convert.ToInt32(Arr(i))
         Next
 
-        ' This drawing is not kept, and a repaint of the form clears it.
-        Using g As Graphics = Me.CreateGraphics()
+        ' The chart is drawn on the form's background image, so a repaint keeps it.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
             DrawPieChart(array, g, New Point(200, 140), New Size(150, 150))
         End Using
     End Sub
@@ -51,11 +53,12 @@ Public Class frm_graph_output_after_consequence_rr
         For i = 0 To Arr.Count - 1
             pieSum += PiePercents(i)
         Next
+        If pieSum = 0 Then Exit Sub
         Dim realPercent As Double = 0
         For i = 0 To Arr.Count - 1
             realPercent = CSng(PiePercents(i) * 100 / pieSum)
         Next
-        Dim StartAngle As Integer = 0
+        Dim StartAngle As Double = 0
 
         ' Legend entries are 30 px apart from y = 130, so the third one is at y = 190.
         Dim k As Integer
@@ -73,13 +76,13 @@ Public Class frm_graph_output_after_consequence_rr
         BaseColors(8) = Color.Aqua
         BaseColors(9) = Color.Black
         For i = 0 To Arr.Count - 1
-            Using ColorBrush As New SolidBrush(BaseColors(i))
+            Using ColorBrush As New SolidBrush(If(i < 10, BaseColors(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 ' Angles come from percent units: counts 3 and 1 give pieSum 4, so slice one
                 ' starts at 0° and sweeps 270°, then StartAngle is 75 and slice two starts at
                 ' 270°.
                 PieGraphic.FillPie(ColorBrush, New Rectangle(PieLocation, PieSize), CSng(StartAngle * 360 / 100), CSng(PiePercents(i) * 100 / pieSum * 360) / 100)
                 PieGraphic.FillRectangle(ColorBrush, 450, k, 20, 20)
-                PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, k))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, k))
                 k = k + 30
             End Using
             ' StartAngle holds the running total in percent, not degrees; the FillPie call
@@ -108,7 +111,7 @@ Public Class frm_graph_output_after_consequence_rr
 
                         While dr.Read
                             Dim CountValue As String = dr("CountValue")
-                            Dim Hazop_risk_ranking_personnel As String = dr("Hazop_risk_ranking_personnel")
+                            Dim Hazop_risk_ranking_personnel As String = dr("Hazop_risk_ranking_personnel").ToString
 
                             row = New String() {CountValue, Hazop_risk_ranking_personnel}
                             DataGridView2.Rows.Add(row)

@@ -36,9 +36,11 @@ Public Class frm_graph_output_after_recom_cons
             AV(i) = Convert.ToInt32(Arr(i))
         Next
 
-        ' This draws straight on the form and no Paint handler repeats it, so a repaint erases the
-        ' chart until Button1 is clicked again.
-        Using g As Graphics = CreateGraphics()
+        ' The chart is drawn on a new background image, so a repaint keeps it and a new click
+        ' leaves nothing of the earlier chart.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
             DrawPieChart(AV, g, New Point(200, 140), New Size(150, 150))
         End Using
     End Sub
@@ -46,11 +48,11 @@ Public Class frm_graph_output_after_recom_cons
         Dim i As Integer
         Dim sum As Integer
         Dim Total As Double
-        Dim start As Integer
+        Dim start As Double
         Dim H As Integer
 
-        ' Slots 0 to 9 are set. Slice i takes colour i by row order, not by rank value, and a
-        ' twelfth group would fail on P_Color(i).
+        ' Slots 0 to 9 are set. Slice i takes colour i by row order, not by rank value; from the
+        ' eleventh group on, a random colour.
         Dim P_Color(10) As Color
 
         'Set colors on the array.
@@ -67,11 +69,11 @@ Public Class frm_graph_output_after_recom_cons
 
         ' Get the total percent.
         sum = 0
-        ' Each group counts at least one record, so sum is above zero whenever a row exists; with
-        ' no rows these loops never run.
+        ' sum is zero when no rows are counted; then nothing is drawn.
         For i = 0 To Arr.Count - 1
             sum = sum + PiePercents(i)
         Next i
+        If sum = 0 Then Exit Sub
 
         ' Find the percentages.
         Total = 0
@@ -79,16 +81,15 @@ Public Class frm_graph_output_after_recom_cons
             Total = CSng((PiePercents(i) * 100) / sum)
         Next i
 
-        ' start holds a running whole percent, and each Double share is rounded when assigned.
-        ' With counts 1 and 2 (sum 3), the first slice sweeps 120°, start becomes 33, and the
-        ' second slice begins at 118.8°.
+        ' start holds the running percent. With counts 1 and 2 (sum 3), the first slice sweeps
+        ' 120° and the second slice begins at 120°.
         start = 0
         ' Legend rows start at y 130 and step 30, with the box at x 450 and the text at x 500.
         H = 130
 
         'Draw the chart.
         For i = 0 To Arr.Count - 1
-            Using br As New SolidBrush(P_Color(i))
+            Using br As New SolidBrush(If(i < 10, P_Color(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
 
                 ' Draw the pie.
                 PieGraphic.FillPie(br,
@@ -100,7 +101,7 @@ Public Class frm_graph_output_after_recom_cons
                 PieGraphic.FillRectangle(br, 450, H, 20, 20)
 
                 ' Draw keys
-                PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, H))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, H))
                 H = H + 30
             End Using
 
@@ -129,11 +130,9 @@ Public Class frm_graph_output_after_recom_cons
                         Dim c As Integer
                         c = 0
                         While dr.Read()
-                            ' A NULL count or rank cannot convert to String and raises
-                            ' InvalidCastException, which the MySqlException handler does not
-                            ' catch.
+                            ' A NULL rank is its own group and is listed as empty text.
                             a = dr("CountValue")
-                            b = dr("Hazop_risk_severity_env")
+                            b = dr("Hazop_risk_severity_env").ToString
 
                             Data = New String() {a, b}
 

@@ -39,7 +39,9 @@ Public Class frm_graph_output_after_recom_like
         For i As Integer = 0 To Arr.Count - 1
             ArrMain(i) = Convert.ToInt32(Arr(i))
         Next
-        Using Graph1 As Graphics = Me.CreateGraphics()
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using Graph1 As Graphics = Graphics.FromImage(BackgroundImage)
             DrawPieChart(ArrMain, Graph1, New Point(200, 140), New Size(150, 150))
         End Using
 
@@ -50,7 +52,8 @@ Public Class frm_graph_output_after_recom_like
     Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
         Dim i, j, cnt As Integer
         Dim r_percent As Double
-        Dim x, y As Integer
+        Dim x As Double
+        Dim y As Integer
         Dim ArrCol(10) As Color
 
         ArrCol(0) = Color.Red
@@ -67,6 +70,7 @@ Public Class frm_graph_output_after_recom_like
         For j = 0 To Arr.Count - 1
             cnt += PiePercents(j)
         Next
+        If cnt = 0 Then Exit Sub
 
         r_percent = CInt(0) 'For the moment
 
@@ -79,20 +83,20 @@ Public Class frm_graph_output_after_recom_like
 
         ' Colours follow the row order of the query, one ArrCol entry per ranking.
         For i = 0 To Arr.Count - 1
-            Using br As SolidBrush = New SolidBrush(ArrCol(i))
+            Using br As SolidBrush = New SolidBrush(If(i < 10, ArrCol(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 ' Angles come from percentages times 3.6. With counts 3 and 1, the first slice
                 ' sweeps 270 degrees from 0 and the second sweeps 90 degrees from 270.
                 PieGraphic.FillPie(br, New Rectangle(PieLocation, PieSize), CSng(x * 360 / 100), CSng(((PiePercents(i) * 100) / cnt) * 360) / 100)
 
                 'Draw color feature details
                 PieGraphic.FillRectangle(br, 450, y, 20, 20)
-                PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, y))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, y))
                 ' Each legend entry sits 30 pixels below the one before it.
                 y += 30
             End Using
 
-            ' x is an Integer, so each running percentage is rounded. With counts 1 and 2, x
-            ' becomes 33, so the second slice starts at 118.8 degrees, not 120.
+            ' x keeps the running percentage unrounded. With counts 1 and 2, the second slice
+            ' starts at 120 degrees.
             x = x + ((PiePercents(i) * 100) / cnt)
         Next
 
@@ -124,7 +128,7 @@ Public Class frm_graph_output_after_recom_like
                         Dim Hazop_risk_freq_env As String
                         While dr.Read()
                             CountValue = CStr(dr("CountValue"))
-                            Hazop_risk_freq_env = CStr(dr("Hazop_risk_freq_env"))
+                            Hazop_risk_freq_env = dr("Hazop_risk_freq_env").ToString
 
                             row = New String() {CountValue, Hazop_risk_freq_env}
                             Me.DataGridView2.Rows.Add(row)

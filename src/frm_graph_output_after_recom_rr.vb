@@ -39,8 +39,10 @@ Public Class frm_graph_output_after_recom_rr
             Values(i) = Convert.ToInt32(Arr(i))
         Next
 
-        ' This drawing is not kept, so a repaint of the form clears it.
-        Using Graph As Graphics = CreateGraphics()
+        ' The chart is drawn on the form's background image, so a repaint keeps it.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using Graph As Graphics = Graphics.FromImage(BackgroundImage)
             DrawPieChart(Values, Graph, New Point(200, 140), New Size(150, 150))
         End Using
     End Sub
@@ -55,13 +57,14 @@ Public Class frm_graph_output_after_recom_rr
         For i As Integer = 0 To Arr.Count - 1
             sum += PiePercents(i)
         Next
+        If sum = 0 Then Exit Sub
 
         Dim pospc As Double = 0
         For i2 As Integer = 0 To Arr.Count - 1
             pospc = CSng((PiePercents(i2) * 100) / sum)
         Next
 
-        Dim pos As Integer = 0
+        Dim pos As Double = 0
         Dim yCoord As Integer = 130
 
         ' Colours are picked by row position, so a ranking's colour depends on its order in the
@@ -80,17 +83,16 @@ Public Class frm_graph_output_after_recom_rr
 
         For i As Integer = 0 To Arr.Count - 1
 
-            Using BRUSH As New SolidBrush(color(i))
+            Using BRUSH As New SolidBrush(If(i < 10, color(i), System.Drawing.Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 ' Angles are percentage times 3.6. For example, counts 3 and 1 give 75% and 25%:
                 ' the first slice sweeps 270 degrees from 0, and the second starts at 270.
                 PieGraphic.FillPie(BRUSH, New Rectangle(PieLocation, PieSize), pos * 360 / 100, CSng(((PiePercents(i) * 100) / sum) * 360) / 100)
                 PieGraphic.FillRectangle(BRUSH, 450, yCoord, 20, 20)
-                PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(System.Drawing.Color.Black), New Point(500, yCoord))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, yCoord))
                 yCoord += 30
             End Using
 
-            ' pos is an Integer, so each running percentage is rounded to a whole number before it
-            ' sets the next slice's start angle.
+            ' pos keeps the running percentage unrounded; it sets the next slice's start angle.
             pos += ((PiePercents(i) * 100) / sum)
         Next
 
@@ -129,7 +131,7 @@ Public Class frm_graph_output_after_recom_rr
 
                         While dr_mysql.Read()
                             CountValue = dr_mysql("CountValue")
-                            Hazop_risk_ranking_env = dr_mysql("Hazop_risk_ranking_env")
+                            Hazop_risk_ranking_env = dr_mysql("Hazop_risk_ranking_env").ToString
                             ' Count comes first and ranking second, to match Column1 and Column2.
                             s = New String() {CountValue, Hazop_risk_ranking_env}
                             DataGridView2.Rows.Add(s)

@@ -44,9 +44,10 @@ Public Class frm_graph_output_before_recom_cons
             pie(j) = Convert.ToInt32(Arr(j))
         Next
 
-        ' The chart is drawn once onto the form surface and is not redrawn by Paint, so anything
-        ' that repaints the form erases it until the button is pressed again.
-        Using g As Graphics = CreateGraphics()
+        ' The chart is drawn on the form's background image, so a repaint keeps it.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
             DrawPieChart(pie, g, New Point(200, 140), New Size(150, 150))
         End Using
     End Sub
@@ -55,17 +56,18 @@ Public Class frm_graph_output_before_recom_cons
         For i = 0 To Arr.Count - 1
             amount += PiePercents(i)
         Next
+        If amount = 0 Then Exit Sub
 
         Dim ConvertPercent As Double = 0
         For i = 0 To Arr.Count - 1
             ConvertPercent = CSng((PiePercents(i) * 100) / amount)
         Next
 
-        Dim begin As Integer = 0
+        Dim begin As Double = 0
         Dim y As Integer = 130 'Location of rectangle height percentage
 
 
-        ' Colours cover the first ten groups; legend squares sit at x 450, 30 pixels apart from y
+        ' Colours cover the first ten groups, random ones the rest; legend squares sit at x 450, 30 pixels apart from y
         ' 130.
         Dim Pie_Color(10) As Color
         Pie_Color(0) = Color.Red
@@ -81,18 +83,17 @@ Public Class frm_graph_output_before_recom_cons
 
 
         For j = 0 To Arr.Count - 1
-            Using currentBrush As New SolidBrush(Pie_Color(j))
+            Using currentBrush As New SolidBrush(If(j < 10, Pie_Color(j), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
 
                 ' Each sweep is the count's share of 360 degrees; counts 3 and 1 give 270 and 90.
-                ' The start angle comes from begin, a running percent kept as a whole number.
+                ' The start angle comes from begin, the running percent.
                 PieGraphic.FillPie(currentBrush, New Rectangle(PieLocation, PieSize), begin * 360 / 100, CSng(PiePercents(j) * 100 / amount * 360) / 100)
                 PieGraphic.FillRectangle(currentBrush, 450, y, 20, 20)
-                PieGraphic.DrawString(Arr_1(j), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, y))
+                PieGraphic.DrawString(Arr_1(j), legend_font, Brushes.Black, New Point(500, y))
                 y = y + 30
 
             End Using
-            ' Integer assignment rounds the added percent, so with counts 1 and 2 the second slice
-            ' starts at 33 percent (118.8 degrees).
+            ' With counts 1 and 2 the second slice starts at 33.3 percent (120 degrees).
             begin = begin + (PiePercents(j) * 100) / amount
         Next
     End Sub
@@ -124,7 +125,7 @@ Public Class frm_graph_output_before_recom_cons
                         While reader.Read
 
                             CountValue = reader("CountValue")
-                            Hazop_risk_severity_assets = reader("Hazop_risk_severity_assets")
+                            Hazop_risk_severity_assets = reader("Hazop_risk_severity_assets").ToString
 
                             row = New String() {CountValue, Hazop_risk_severity_assets}
 

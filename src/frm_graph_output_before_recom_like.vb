@@ -40,8 +40,10 @@ Public Class frm_graph_output_before_recom_like
         For i = 0 To Arr.Count - 1
             B(i) = Convert.ToInt32(Arr(i))
         Next
-        ' This draws straight onto the form, so the chart lasts only until the form repaints.
-        Using g As Graphics = CreateGraphics()
+        ' This draws on the form's background image, so the chart stays when the form repaints.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
 
             DrawPieChart(
                 B,
@@ -58,12 +60,13 @@ Public Class frm_graph_output_before_recom_like
         For i = 0 To Arr.Count - 1
             NodeCount = NodeCount + PiePercents(i)
         Next
+        If NodeCount = 0 Then Exit Sub
         Dim Percentage As Double = 0
 
         For i = 0 To Arr.Count - 1
             Percentage = CSng(PiePercents(i) * 100 / NodeCount)
         Next
-        Dim PieAngle As Integer = 0
+        Dim PieAngle As Double = 0
         Dim yTmp As Integer = 130
         ' Colours are assigned by row index, so the pie slice and its legend square share a
         ' colour.
@@ -79,7 +82,7 @@ Public Class frm_graph_output_before_recom_like
         col_source(8) = Color.Aqua
         col_source(9) = Color.Black
         For i = 0 To Arr.Count - 1
-            Using brush As New SolidBrush(col_source(i))
+            Using brush As New SolidBrush(If(i < 10, col_source(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
 
                 PieGraphic.FillPie(
                     brush,
@@ -93,8 +96,8 @@ Public Class frm_graph_output_before_recom_like
 
                 PieGraphic.DrawString(
                     CStr(Arr_1.Item(i)),
-                    New Font("Arial", 16),
-                    New SolidBrush(Color.Black),
+                    legend_font,
+                    Brushes.Black,
                     New Point(500, yTmp))
 
                 yTmp += 30
@@ -127,7 +130,7 @@ Public Class frm_graph_output_before_recom_like
                         Dim itemcol As String
                         While SQLDataReader.Read
                             itemcount = SQLDataReader.Item("CountValue")
-                            itemcol = SQLDataReader.Item("Hazop_risk_freq_assets")
+                            itemcol = SQLDataReader.Item("Hazop_risk_freq_assets").ToString
                             row = New String() {itemcount, itemcol}
                             Me.DataGridView2.Rows.Add(row)
                             i = i + 1

@@ -37,8 +37,10 @@ Public Class frm_graph_output_before_recom_rr
 			arr_value(i) = Convert.ToInt32(Arr(i))
 		Next
 
-		' There is no Paint handler, so the chart is not redrawn when the form repaints.
-		Using g As Graphics = CreateGraphics()
+		' The chart is drawn on the form's background image, so a repaint keeps it.
+		BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+		BackgroundImageLayout = ImageLayout.None
+		Using g As Graphics = Graphics.FromImage(BackgroundImage)
 			DrawPieChart(arr_value, g, New Point(200, 140), New Size(150, 150))
 		End Using
 	End Sub
@@ -49,13 +51,14 @@ Public Class frm_graph_output_before_recom_rr
 		For i = 0 To Arr.Count - 1
 			c += PiePercents(i)
 		Next
+		If c = 0 Then Exit Sub
 
 		Dim total As Double = 0
 		For i = 0 To Arr.Count - 1
 			total = CSng((PiePercents(i) * 100) / c)  'This will define x%
 		Next
 
-		Dim startAngle As Integer = 0
+		Dim startAngle As Double = 0
 
 		Dim box_y As Integer = 130
 		Dim b(10) As Color
@@ -72,18 +75,18 @@ Public Class frm_graph_output_before_recom_rr
 		b(9) = Color.Black
 
 		For i = 0 To Arr.Count - 1
-			' Each ranking takes the colour at its row index. b only has indices 0 to 10.
-			Using Piebrush As New SolidBrush(b(i))
+			' Each ranking takes the colour at its row index, from the eleventh on a random one.
+			Using Piebrush As New SolidBrush(If(i < 10, b(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
 				' Angles are in degrees, taken from each share of the total. Counts 3 and 1 give c
 				' = 4: the first slice is 75%, so 270°. The second starts at 75 × 3.6 = 270° and
 				' sweeps 90°.
 				PieGraphic.FillPie(Piebrush, New Rectangle(PieLocation, PieSize), startAngle * 360 / 100, CSng(((PiePercents(i) * 100) / c) * 360) / 100)
 				PieGraphic.FillRectangle(Piebrush, 450, box_y, 20, 20)
-				PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, box_y))
+				PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, box_y))
 				box_y += 30
 			End Using
-			' startAngle keeps whole percents, so shares are rounded as they add up. Counts 1 and
-			' 2 start the second slice at 33%, which is 118.8°.
+			' startAngle keeps the running percent. Counts 1 and 2 start the second slice at
+			' 33.3%, which is 120°.
 			startAngle += (PiePercents(i) * 100) / c
 		Next
 
@@ -109,7 +112,7 @@ Public Class frm_graph_output_before_recom_rr
 						s = {"Product 1", "1000"}
 						While DR.Read
 							Dim str1 As String = DR("CountValue")
-							Dim str2 As String = DR("Hazop_risk_ranking_assets")
+							Dim str2 As String = DR("Hazop_risk_ranking_assets").ToString
 							s = {str1, str2}
 							DataGridView2.Rows.Add(s)
 							ii += 1

@@ -51,9 +51,10 @@ Public Class frm_graph_output_guideword
 
         Next
 
-        ' The chart is drawn straight onto the form rather than in Paint, so anything that
-        ' repaints the form clears it until the button is clicked again.
-        Using pie = CreateGraphics()
+        ' The chart is drawn on the form's background image, so a repaint keeps it.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using pie = Graphics.FromImage(BackgroundImage)
             DrawPieChart(PiePercent, pie, New Point(200, 140), New Size(150, 150))
         End Using
 
@@ -66,6 +67,7 @@ Public Class frm_graph_output_guideword
         For k As Integer = 0 To Arr.Count - 1
             total += PiePercents(k)
         Next
+        If total = 0 Then Exit Sub
 
 
         i = 0
@@ -73,7 +75,7 @@ Public Class frm_graph_output_guideword
             i = CSng(PiePercents(c) * 100 / total)
         Next
 
-        Dim beginAngle As Integer = 0
+        Dim beginAngle As Double = 0
         Dim LegY As Integer = 130
         Dim PieColor(10) As Color
 
@@ -90,17 +92,17 @@ Public Class frm_graph_output_guideword
 
 
         For colorIndex As Integer = 0 To Arr.Count - 1
-            Using solidbrush = New SolidBrush(PieColor(colorIndex))
+            Using solidbrush = New SolidBrush(If(colorIndex < 10, PieColor(colorIndex), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 PieGraphic.FillPie(solidbrush, New Rectangle(PieLocation, PieSize), beginAngle * 360 / 100, CSng(PiePercents(colorIndex) * 100 / total * 360) / 100)
 
                 ' Each legend square shares its slice's brush and sits 30 pixels below the
                 ' previous one.
                 PieGraphic.FillRectangle(solidbrush, 450, LegY, 20, 20)
-                PieGraphic.DrawString(Arr_1(colorIndex), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, LegY))
+                PieGraphic.DrawString(Arr_1(colorIndex), legend_font, Brushes.Black, New Point(500, LegY))
 
                 LegY += 30
             End Using
-            ' beginAngle is kept in whole percent and turned into degrees by the start-angle term
+            ' beginAngle is kept in percent and turned into degrees by the start-angle term
             ' above. For counts 3 and 1 (total 4), the first slice sweeps 75 * 360 / 100 = 270
             ' degrees and the next starts at 270.
             beginAngle += PiePercents(colorIndex) * 100 / total
@@ -138,7 +140,7 @@ Public Class frm_graph_output_guideword
                         Dim row As String() = New String() {"Product 1", "1000"}
                         While reader.Read()
                             Dim CountValue As String = reader("CountValue")
-                            Dim guide_word_hazop As String = reader("guide_word_hazop")
+                            Dim guide_word_hazop As String = reader("guide_word_hazop").ToString
 
                             row = New String() {CountValue, guide_word_hazop}
                             Me.DataGridView2.Rows.Add(row)

@@ -41,9 +41,10 @@ Public Class frm_graph_output_guideword_parameter
             Sum_1(i) = Convert.ToInt32(Arr.Item(i))
 
         Next
-        ' The chart is drawn straight onto the form and not redrawn on Paint, so a repaint erases
-        ' it.
-        Using g As Graphics = CreateGraphics
+        ' The chart is drawn on the form's background image, so a repaint keeps it.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using g As Graphics = Graphics.FromImage(BackgroundImage)
             DrawPieChart(Sum_1, g, New Point(200, 140), New System.Drawing.Size(150, 150))
         End Using
     End Sub
@@ -54,17 +55,18 @@ Public Class frm_graph_output_guideword_parameter
         For n = 0 To Arr.Count - 1
             SumTotal += PiePercents(n)
         Next
+        If SumTotal = 0 Then Exit Sub
         trPercentage = 0
         For n = 0 To Arr.Count - 1
             trPercentage = CSng((PiePercents(n) * 100) / SumTotal)
         Next
 
-        Dim lastangle As Integer = 0
+        Dim lastangle As Double = 0
         Dim x As Integer = 450
         Dim y As Integer = 130
 
-        ' Slice and legend colours are picked by row index, so the row count has to stay within
-        ' this array.
+        ' Slice and legend colours are picked by row index; rows past this array get random
+        ' colours.
         Dim colors(10) As Color
         colors(0) = Color.Red
         colors(1) = Color.Yellow
@@ -78,16 +80,15 @@ Public Class frm_graph_output_guideword_parameter
         colors(9) = Color.Black
 
         For i = 0 To Arr.Count - 1
-            Using b As New SolidBrush(colors(i))
-                ' Start angles come from lastangle, a running percent rounded to whole numbers,
-                ' while the sweep is exact; with counts 1 and 2 the first slice sweeps 120° but
-                ' the second starts at 33 * 3.6 = 118.8°.
+            Using b As New SolidBrush(If(i < 10, colors(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Calibri", 16)
+                ' Start angles come from lastangle, the running percent; with counts 1 and 2 the
+                ' first slice sweeps 120° and the second starts at 120°.
                 PieGraphic.FillPie(b, New Rectangle(PieLocation, PieSize), CSng(lastangle * 360 / 100), CSng(((PiePercents(i) * 100) / SumTotal) * 360) / 100)
                 PieGraphic.FillRectangle(b, x, y, 20, 20)
-                PieGraphic.DrawString(CStr(Arr_1(i)), New Font("Calibri", 16), New SolidBrush(Color.Black), New Point(500, y))
+                PieGraphic.DrawString(CStr(Arr_1(i)), legend_font, Brushes.Black, New Point(500, y))
                 y += 30
             End Using
-            lastangle = CInt(lastangle + (PiePercents(i) * 100) / SumTotal)
+            lastangle = lastangle + (PiePercents(i) * 100) / SumTotal
         Next
 
     End Sub
@@ -109,7 +110,7 @@ Public Class frm_graph_output_guideword_parameter
                         Dim ary() As String = New String() {"Product 1", "1000"}
                         While dr.Read
                             Dim Data_1 As String = CStr(dr("CountValue"))
-                            Dim Data_2 As String = CStr(dr("guideword_parameter"))
+                            Dim Data_2 As String = dr("guideword_parameter").ToString
                             ' Count first, label second, to match the grid columns; the chart
                             ' reads them back by cell index.
                             ary = New String() {Data_1, Data_2}

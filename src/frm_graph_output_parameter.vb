@@ -36,9 +36,10 @@ Public Class frm_graph_output_parameter
         For i = 0 To Arr.Count - 1
             PiePercents(i) = Convert.ToInt32(Arr(i))
         Next
-        ' Drawing through CreateGraphics is not kept, so a repaint erases the chart until the
-        ' button is pressed again.
-        Using PieGraphic = CreateGraphics()
+        ' The chart is drawn on the form's background image, so a repaint keeps it.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using PieGraphic = Graphics.FromImage(BackgroundImage)
             DrawPieChart(PiePercents, PieGraphic, New Point(200, 140), New Size(150, 150))
         End Using
     End Sub
@@ -46,13 +47,14 @@ Public Class frm_graph_output_parameter
     Public Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
         Dim TotalPercent As Integer = 0
         Dim percent As Double
-        Dim y As Integer
+        Dim y As Double
         Dim x As Integer
         Dim colors() As Color
 
         For i = 0 To Arr.Count - 1
             TotalPercent += PiePercents(i)
         Next
+        If TotalPercent = 0 Then Exit Sub
 
         percent = 0
         For i = 0 To Arr.Count - 1
@@ -77,19 +79,18 @@ Public Class frm_graph_output_parameter
         'end initialize colors
 
         For i = 0 To Arr.Count - 1
-            ' Slice and legend box take the colour at their row index; only indices 0 to 9 are
-            ' assigned.
-            Using brush As New SolidBrush(colors(i))
+            ' Slice and legend box take the colour at their row index; from index 10 on, a
+            ' random one.
+            Using brush As New SolidBrush(If(i < 10, colors(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 ' Angles are in percent of the total, times 3.6 for degrees. With counts 3 and 1
                 ' the total is 4, so the first slice sweeps 270 degrees from 0 and the second
                 ' sweeps 90 from 270.
                 PieGraphic.FillPie(brush, New Rectangle(PieLocation, PieSize), CSng(y * 360 / 100), CSng(((PiePercents(i) * 100) / TotalPercent) * 360) / 100)
                 PieGraphic.FillRectangle(brush, 450, x, 20, 20)
-                PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, x))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, x))
                 x += 30
             End Using
-            ' y holds the running percentage as an Integer, so each addition is rounded to a whole
-            ' number before the next slice starts.
+            ' y holds the running percentage where the next slice starts.
             y += ((PiePercents(i) * 100) / TotalPercent)
         Next
 
@@ -120,7 +121,7 @@ Public Class frm_graph_output_parameter
                         row = New String() {"Product 1", "1000"}
                         While MySQLReader.Read()
                             a = (CStr(MySQLReader("CountValue")))
-                            B = CStr(MySQLReader("parameter_hazop"))
+                            B = MySQLReader("parameter_hazop").ToString
                             row = New String() {a, B}
                             DataGridView2.Rows.Add(row)
                             count = count + 1

@@ -39,9 +39,10 @@ Public Class frm_graph_output_priority
         For loopAx As Integer = 0 To (Arr.Count - 1)
             PieArr(loopAx) = Convert.ToInt32(Arr(loopAx))
         Next
-        ' Drawing through CreateGraphics is not kept, so a repaint wipes the chart until the
-        ' button is pressed again.
-        Using graphics As Graphics = Me.CreateGraphics()
+        ' The chart is drawn on the form's background image, so a repaint keeps it.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using graphics As Graphics = Drawing.Graphics.FromImage(BackgroundImage)
             DrawPieChart(PieArr, graphics, New Point(200, 140), New Size(150, 150))
         End Using
     End Sub
@@ -55,13 +56,14 @@ ByVal PieSize As Size)
         For loopAx As Integer = 0 To (Arr.Count - 1)
             Totals += PiePercents(loopAx)
         Next
+        If Totals = 0 Then Exit Sub
 
         Dim Pers As Double = 0
         For loopAx As Integer = 0 To (Arr.Count - 1)
             Pers = CSng((PiePercents(loopAx)) * 100 / Totals)
         Next
 
-        Dim PieStart As Integer = 0
+        Dim PieStart As Double = 0
         Dim Value1 As Integer = 130
         Dim PieColors(10) As Color
         PieColors(0) = Color.Red
@@ -79,14 +81,14 @@ ByVal PieSize As Size)
         ' Slice, legend square and label share the index, so the first group is red; legend rows
         ' sit 30 pixels apart from y = 130.
         For loopAx As Integer = 0 To (Arr.Count - 1)
-            Using DrawBrush As New SolidBrush(PieColors(loopAx))
+            Using DrawBrush As New SolidBrush(If(loopAx < 10, PieColors(loopAx), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Drawing.Font("Arial", 16)
                 PieGraphic.FillPie(DrawBrush, New Rectangle(PieLocation, PieSize),
              PieStart * 360 / 100, CSng((((PiePercents(loopAx)) * 100 / Totals)) * 360.0) / 100)
                 PieGraphic.FillRectangle(DrawBrush, 450, Value1, 20, 20)
-                PieGraphic.DrawString(Arr_1(loopAx), New Drawing.Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, Value1))
+                PieGraphic.DrawString(Arr_1(loopAx), legend_font, Brushes.Black, New Point(500, Value1))
                 Value1 += 30
             End Using
-            ' Assigning to Integer rounds each share to a whole percent; counts 3 and 1 give
+            ' PieStart keeps the running percent unrounded; counts 3 and 1 give
             ' PieStart 75, so the next slice starts at 270 degrees.
             PieStart += (PiePercents(loopAx)) * 100 / Totals
 
@@ -110,7 +112,7 @@ ByVal PieSize As Size)
                         Dim row As String() = New String() {"Product 1", "1000"}
                         While dt.Read
                             Dim CountValue As String = CStr(dt("CountValue"))
-                            Dim Title As String = CStr(dt("action_priority"))
+                            Dim Title As String = dt("action_priority").ToString
                             ' Count in cell 0, priority in cell 1, as read back below.
                             row = New String() {CountValue, Title}
                             Me.DataGridView2.Rows.Add(row)

@@ -37,9 +37,10 @@ Public Class frm_graph_output_status
             ArrVal(i) = Convert.ToInt32(Arr(i))
         Next
 
-        ' This draws straight onto the form, and nothing in this class redraws it, so the chart
-        ' lasts only until the next repaint.
-        Using formGraphic As Graphics = CreateGraphics()
+        ' This draws on the form's background image, so the chart stays through repaints.
+        BackgroundImage = New Bitmap(ClientSize.Width, ClientSize.Height)
+        BackgroundImageLayout = ImageLayout.None
+        Using formGraphic As Graphics = Graphics.FromImage(BackgroundImage)
             '绘制饼图
             DrawPieChart(ArrVal, formGraphic, New Point(200, 140), New Size(150, 150))
         End Using
@@ -53,6 +54,7 @@ Public Class frm_graph_output_status
         For i As Integer = 0 To Arr.Count - 1
             total += PiePercents(i)
         Next
+        If total = 0 Then Exit Sub
 
         LoopV = CDbl(0)
 
@@ -61,7 +63,7 @@ Public Class frm_graph_output_status
         Next
 
 
-        Dim currenPercent As Integer = 0
+        Dim currenPercent As Double = 0
         Dim CurrentLeg As Integer = 130
 
         Dim colors() As Color = {Color.Red, Color.Yellow, Color.Blue, Color.Green, Color.Orange, Color.LightSkyBlue, Color.DeepPink, Color.White, Color.Aqua, Color.Black, Nothing}
@@ -70,7 +72,7 @@ Public Class frm_graph_output_status
         ' order.
         For i As Integer = 0 To Arr.Count - 1
 
-            Using FillBrush As New SolidBrush(colors(i))
+            Using FillBrush As New SolidBrush(If(i < 10, colors(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 '绘制饼图
                 PieGraphic.FillPie(FillBrush, New Rectangle(PieLocation, PieSize), currenPercent * 360 / 100,
                                                                 (PiePercents(i) * 100 / total) * 360 / 100)
@@ -78,13 +80,13 @@ Public Class frm_graph_output_status
                 PieGraphic.FillRectangle(FillBrush, 450, CurrentLeg, 20, 20)
 
                 '绘制说明文字
-                PieGraphic.DrawString(Arr_1(i), New Font("Arial", 16), New SolidBrush(Color.Black), New Point(500, CurrentLeg))
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, CurrentLeg))
 
                 CurrentLeg += 30
             End Using
 
-            ' currenPercent is an Integer, so each slice's share is rounded when added. For counts
-            ' 1 and 2 (total 3), 33.33 becomes 33 and the next slice starts at 118.8 degrees.
+            ' currenPercent keeps each slice's share unrounded. For counts 1 and 2 (total 3), the
+            ' next slice starts at 120 degrees.
             currenPercent += (PiePercents(i) * 100 / total)
         Next
 
@@ -112,7 +114,7 @@ Public Class frm_graph_output_status
 
                         While reader.Read()
                             str_count_analytics = reader("CountValue")
-                            str_Status_Action = reader("Status_Action")
+                            str_Status_Action = reader("Status_Action").ToString
                             newdata = {str_count_analytics, str_Status_Action}
                             DataGridView2.Rows.Add(newdata)
                             intCount = intCount + 1
