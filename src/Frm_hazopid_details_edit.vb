@@ -163,20 +163,21 @@ Public Class frm_hazopid_details_edit
                     Dim review_date_app As String = reader1("review_date_hazop").ToString
 
                     ' The stored date text must begin with a four-digit year at positions 0 to 3,
-                    ' the month at 5 to 6 and the day at 8 to 9. Shorter text throws
-                    ' ArgumentOutOfRangeException, which the MySqlException handler below does not
-                    ' catch.
-                    Dim year As String = review_date_app.Substring(0, 4)
-                    Dim month As String = review_date_app.Substring(5, 2)
-                    Dim day As String = review_date_app.Substring(8, 2)
-                    review_date_app = day & "/" & month & "/" & year
+                    ' the month at 5 to 6 and the day at 8 to 9. Shorter text, such as a NULL
+                    ' column, leaves the picker as it is.
+                    If review_date_app.Length >= 10 Then
+                        Dim year As String = review_date_app.Substring(0, 4)
+                        Dim month As String = review_date_app.Substring(5, 2)
+                        Dim day As String = review_date_app.Substring(8, 2)
+                        review_date_app = day & "/" & month & "/" & year
 
-                    ' The rebuilt text is parsed with InvariantInfo, so the result does not depend
-                    ' on the machine culture. Non-digit parts throw FormatException, which also
-                    ' escapes the handler.
-                    Dim DateTimeObj As DateTime = DateTime.ParseExact(review_date_app, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        ' The rebuilt text is parsed with InvariantInfo, so the result does not depend
+                        ' on the machine culture. Non-digit parts throw FormatException, which also
+                        ' escapes the handler.
+                        Dim DateTimeObj As DateTime = DateTime.ParseExact(review_date_app, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
 
-                    dtp_hazop_review_date.Value = DateTimeObj
+                        dtp_hazop_review_date.Value = DateTimeObj
+                    End If
                     cbx_hazop_guide_word.Text = reader1("guide_word_hazop").ToString
                     cbx_hazop_parameter.Text = reader1("parameter_hazop").ToString
                     rtbx_hazop_deviation.Text = reader1("deviation_hazop").ToString

@@ -340,20 +340,21 @@ Public Class frm_hazopid_copy_revise
 
 
                 ' The stored value's text must begin with a four-digit year, followed by a
-                ' two-digit month at 5-6 and a two-digit day at 8-9. A shorter string makes
-                ' Substring throw ArgumentOutOfRangeException, and non-digits make ParseExact
-                ' throw FormatException.
+                ' two-digit month at 5-6 and a two-digit day at 8-9. A shorter string leaves the
+                ' picker as it is, and non-digits make ParseExact throw FormatException.
                 Dim date_RP As String = rdr("review_date_hazop").ToString
-                Dim year As String = date_RP.Substring(0, 4)
-                Dim month As String = date_RP.Substring(5, 2)
-                Dim day As String = date_RP.Substring(8, 2)
-                date_RP = day + "/" & month & "/" & year
+                If date_RP.Length >= 10 Then
+                    Dim year As String = date_RP.Substring(0, 4)
+                    Dim month As String = date_RP.Substring(5, 2)
+                    Dim day As String = date_RP.Substring(8, 2)
+                    date_RP = day + "/" & month & "/" & year
 
 
-                ' InvariantCulture makes "/" match literally, whatever date separator the
-                ' machine's culture uses.
-                Dim result As Date = Date.ParseExact(date_RP, "dd/MM/yyyy", CultureInfo.InvariantCulture)
-                dtp_hazop_review_date.Value = result
+                    ' InvariantCulture makes "/" match literally, whatever date separator the
+                    ' machine's culture uses.
+                    Dim result As Date = Date.ParseExact(date_RP, "dd/MM/yyyy", CultureInfo.InvariantCulture)
+                    dtp_hazop_review_date.Value = result
+                End If
 
                 cbx_hazop_guide_word.Text = rdr("guide_word_hazop").ToString
                 cbx_hazop_parameter.Text = rdr("parameter_hazop").ToString

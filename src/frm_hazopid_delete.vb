@@ -168,19 +168,21 @@ Public Class frm_hazopid_delete
                     rtbx_hazop_team_members.Text = (hazopReader("Team_members_hazop")).ToString
 
                     ' The stored value must start with year, month and day at character offsets 0,
-                    ' 5 and 8, as in a yyyy-MM-dd form. A value shorter than ten characters makes
-                    ' Substring throw.
+                    ' 5 and 8, as in a yyyy-MM-dd form. A value shorter than ten characters leaves
+                    ' the picker as it is.
                     Dim DateString As String = (hazopReader("review_date_hazop")).ToString
-                    Dim Year As String = DateString.Substring(0, 4)
-                    Dim Month As String = DateString.Substring(5, 2)
-                    Dim Day As String = DateString.Substring(8, 2)
+                    If DateString.Length >= 10 Then
+                        Dim Year As String = DateString.Substring(0, 4)
+                        Dim Month As String = DateString.Substring(5, 2)
+                        Dim Day As String = DateString.Substring(8, 2)
 
-                    DateString = Day & "/" & Month & "/" & Year
+                        DateString = Day & "/" & Month & "/" & Year
 
-                    ' The parse uses the invariant culture, so the date the picker shows does not
-                    ' depend on the user's regional settings.
-                    Dim newDate As Date = Date.ParseExact(DateString, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    dtp_hazop_review_date.Value = newDate
+                        ' The parse uses the invariant culture, so the date the picker shows does not
+                        ' depend on the user's regional settings.
+                        Dim newDate As Date = Date.ParseExact(DateString, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        dtp_hazop_review_date.Value = newDate
+                    End If
 
                     cbx_hazop_guide_word.Text = (hazopReader("guide_word_hazop")).ToString
                     cbx_hazop_parameter.Text = (hazopReader("parameter_hazop")).ToString

@@ -181,17 +181,18 @@ Public Class frm_hazopid_details
                     Dim var_review_date_dd As String
                     ' The slices need the year at characters 0-3, the month at 5-6 and the day at
                     ' 8-9. For example, "yyyy-MM-dd ..." becomes "dd/MM/yyyy". A shorter or NULL
-                    ' value throws here, and that exception is not a MySqlException, so the catch
-                    ' below does not handle it.
-                    var_review_date_yy = var_review_date.Substring(0, 4)
-                    var_review_date_mm = var_review_date.Substring(5, 2)
-                    var_review_date_dd = var_review_date.Substring(8, 2)
+                    ' value leaves the picker as it is.
+                    If var_review_date.Length >= 10 Then
+                        var_review_date_yy = var_review_date.Substring(0, 4)
+                        var_review_date_mm = var_review_date.Substring(5, 2)
+                        var_review_date_dd = var_review_date.Substring(8, 2)
 
-                    var_review_date = var_review_date_dd & "/" & var_review_date_mm & "/" & var_review_date_yy
-                    ' The invariant culture makes the parse independent of the machine's regional
-                    ' settings.
-                    Dim result_date As DateTime = DateTime.ParseExact(var_review_date, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
-                    dtp_hazop_review_date.Value = result_date
+                        var_review_date = var_review_date_dd & "/" & var_review_date_mm & "/" & var_review_date_yy
+                        ' The invariant culture makes the parse independent of the machine's regional
+                        ' settings.
+                        Dim result_date As DateTime = DateTime.ParseExact(var_review_date, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
+                        dtp_hazop_review_date.Value = result_date
+                    End If
 
                     'deviation tab
                     cbx_hazop_guide_word.Text = reader.Item("guide_word_hazop").ToString

@@ -147,24 +147,25 @@ Public Class frm_hazopid_details_original
                     Dim my_review_date As String = reader3.Item("review_date_hazop").ToString()
                     ' The stored date is read as text and cut by position, so the year must sit in
                     ' characters 0-3, the month in 5-6 and the day in 8-9, as in a "yyyy-MM-dd"
-                    ' form. A string shorter than ten characters, including an empty value, throws
-                    ' ArgumentOutOfRangeException, which the MySqlException handler below does not
-                    ' catch.
-                    Dim year4 As String = my_review_date.Substring(0, 4)
-                    Dim month4 As String = my_review_date.Substring(5, 2)
-                    Dim day4 As String = my_review_date.Substring(8, 2)
+                    ' form. A string shorter than ten characters, including an empty value, leaves
+                    ' the picker as it is.
+                    If my_review_date.Length >= 10 Then
+                        Dim year4 As String = my_review_date.Substring(0, 4)
+                        Dim month4 As String = my_review_date.Substring(5, 2)
+                        Dim day4 As String = my_review_date.Substring(8, 2)
 
-                    ' The pieces are reassembled as "dd/MM/yyyy" so they match the exact pattern
-                    ' parsed next and the picker's custom format.
-                    Dim datestr4 As String = day4 + "/" + month4 + "/" + year4
+                        ' The pieces are reassembled as "dd/MM/yyyy" so they match the exact pattern
+                        ' parsed next and the picker's custom format.
+                        Dim datestr4 As String = day4 + "/" + month4 + "/" + year4
 
-                    Dim num_date4 As System.DateTime
+                        Dim num_date4 As System.DateTime
 
-                    ' The invariant culture keeps the "/" separator and digit parsing the same
-                    ' whatever the user's regional settings. Non-numeric pieces throw
-                    ' FormatException, which is not caught here either.
-                    num_date4 = DateTime.ParseExact(datestr4, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    dtp_hazop_review_date.Value = num_date4
+                        ' The invariant culture keeps the "/" separator and digit parsing the same
+                        ' whatever the user's regional settings. Non-numeric pieces throw
+                        ' FormatException, which is not caught here.
+                        num_date4 = DateTime.ParseExact(datestr4, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        dtp_hazop_review_date.Value = num_date4
+                    End If
 
                     '----------------------------------------------------------------------------------------------------------------------------------
 

@@ -65,24 +65,27 @@ Public Class frm_node_delete
                     Dim dateString As String = adapter.Item("Node_Start_date").ToString
                     ' Expects the date text to start year-first: year at 0-3, month at 5-6, day at
                     ' 8-9. For example, "yyyy-MM-dd hh:mm:ss" becomes "dd/MM/yyyy". Text shorter
-                    ' than 10 characters throws ArgumentOutOfRangeException, which the
-                    ' MySqlException handler does not catch.
-                    Dim year As String = dateString.Substring(0, 4)
-                    Dim month As String = dateString.Substring(5, 2)
-                    Dim day As String = dateString.Substring(8, 2)
-                    dateString = day & "/" & month & "/" & year
-                    ' Any part that is not a valid day, month or year throws FormatException here.
-                    Dim date1 As Date = Date.ParseExact(dateString, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    dtp_node_start_date.Value = date1
+                    ' than 10 characters, such as a NULL column, leaves the picker as it is.
+                    If dateString.Length >= 10 Then
+                        Dim year As String = dateString.Substring(0, 4)
+                        Dim month As String = dateString.Substring(5, 2)
+                        Dim day As String = dateString.Substring(8, 2)
+                        dateString = day & "/" & month & "/" & year
+                        ' Any part that is not a valid day, month or year throws FormatException here.
+                        Dim date1 As Date = Date.ParseExact(dateString, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        dtp_node_start_date.Value = date1
+                    End If
 
                     ' Convert the date to dd/MM/yyyy format
                     Dim dateString2 As String = adapter.Item("Node_Completion_date").ToString
-                    Dim year2 As String = dateString2.Substring(0, 4)
-                    Dim month2 As String = dateString2.Substring(5, 2)
-                    Dim day2 As String = dateString2.Substring(8, 2)
-                    dateString2 = day2 & "/" & month2 & "/" & year2
-                    Dim date2 As Date = Date.ParseExact(dateString2, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    dtp_node_completion_date.Value = date2
+                    If dateString2.Length >= 10 Then
+                        Dim year2 As String = dateString2.Substring(0, 4)
+                        Dim month2 As String = dateString2.Substring(5, 2)
+                        Dim day2 As String = dateString2.Substring(8, 2)
+                        dateString2 = day2 & "/" & month2 & "/" & year2
+                        Dim date2 As Date = Date.ParseExact(dateString2, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        dtp_node_completion_date.Value = date2
+                    End If
                     Me.tbx_node_project_name.Text = adapter.Item("Node_Project_Name").ToString
                     Me.rtbx_node_dwg_and_doc.Text = adapter.Item("Node_dwg_and_doc").ToString
                     Me.rtbx_node_remarks_1.Text = adapter.Item("Node_remarks_1").ToString

@@ -61,27 +61,30 @@ Public Class frm_node_details
 
                     mysql_date_time_string = reader.Item("Node_Start_date").ToString
                     ' The date text must hold the year at 0-3, the month at 5-6 and the day at
-                    ' 8-9, as in "yyyy-MM-dd ...". A NULL column gives an empty string, and
-                    ' Substring then throws an exception that the MySqlException catch below does
-                    ' not handle.
-                    mysql_date_time_string_year = mysql_date_time_string.Substring(0, 4)
-                    mysql_date_time_string_month = mysql_date_time_string.Substring(5, 2)
-                    mysql_date_time_string_day = mysql_date_time_string.Substring(8, 2)
-                    mysql_date_time_string = mysql_date_time_string_day & "/" & mysql_date_time_string_month & "/" & mysql_date_time_string_year
+                    ' 8-9, as in "yyyy-MM-dd ...". A NULL column gives an empty string, which
+                    ' leaves the picker as it is.
+                    If mysql_date_time_string.Length >= 10 Then
+                        mysql_date_time_string_year = mysql_date_time_string.Substring(0, 4)
+                        mysql_date_time_string_month = mysql_date_time_string.Substring(5, 2)
+                        mysql_date_time_string_day = mysql_date_time_string.Substring(8, 2)
+                        mysql_date_time_string = mysql_date_time_string_day & "/" & mysql_date_time_string_month & "/" & mysql_date_time_string_year
 
-                    ' Parsing with the invariant culture keeps the rebuilt dd/MM/yyyy text
-                    ' readable whatever culture the user's machine uses.
-                    Dim myDate As DateTime = DateTime.ParseExact(mysql_date_time_string, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    dtp_node_start_date.Value = myDate
+                        ' Parsing with the invariant culture keeps the rebuilt dd/MM/yyyy text
+                        ' readable whatever culture the user's machine uses.
+                        Dim myDate As DateTime = DateTime.ParseExact(mysql_date_time_string, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        dtp_node_start_date.Value = myDate
+                    End If
 
                     mysql_date_time_string = reader.Item("Node_Completion_date").ToString
-                    mysql_date_time_string_year = mysql_date_time_string.Substring(0, 4)
-                    mysql_date_time_string_month = mysql_date_time_string.Substring(5, 2)
-                    mysql_date_time_string_day = mysql_date_time_string.Substring(8, 2)
-                    mysql_date_time_string = mysql_date_time_string_day & "/" & mysql_date_time_string_month & "/" & mysql_date_time_string_year
+                    If mysql_date_time_string.Length >= 10 Then
+                        mysql_date_time_string_year = mysql_date_time_string.Substring(0, 4)
+                        mysql_date_time_string_month = mysql_date_time_string.Substring(5, 2)
+                        mysql_date_time_string_day = mysql_date_time_string.Substring(8, 2)
+                        mysql_date_time_string = mysql_date_time_string_day & "/" & mysql_date_time_string_month & "/" & mysql_date_time_string_year
 
-                    Dim myDate2 As DateTime = DateTime.ParseExact(mysql_date_time_string, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    dtp_node_completion_date.Value = myDate2
+                        Dim myDate2 As DateTime = DateTime.ParseExact(mysql_date_time_string, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        dtp_node_completion_date.Value = myDate2
+                    End If
 
                     tbx_node_project_name.Text = reader.Item("Node_Project_Name").ToString
                     rtbx_node_dwg_and_doc.Text = reader.Item("Node_dwg_and_doc").ToString

@@ -60,28 +60,31 @@ Public Class frm_node_details_edit
 
 
                     ' The substring positions expect the stored value's text to start in
-                    ' yyyy?MM?dd form: year at 0–3, month at 5–6, day at 8–9. A shorter string
-                    ' throws ArgumentOutOfRangeException, which the MySqlException handler does
-                    ' not catch.
+                    ' yyyy?MM?dd form: year at 0–3, month at 5–6, day at 8–9. A shorter string,
+                    ' such as a NULL column, leaves the picker as it is.
                     Dim Node_Start_date As String = mySqlReader("Node_Start_date").ToString()
-                    Dim year As String = Node_Start_date.Substring(0, 4)
-                    Dim month As String = Node_Start_date.Substring(5, 2)
-                    Dim day As String = Node_Start_date.Substring(8, 2)
-                    Node_Start_date = day & "/" & month & "/" & year
+                    If Node_Start_date.Length >= 10 Then
+                        Dim year As String = Node_Start_date.Substring(0, 4)
+                        Dim month As String = Node_Start_date.Substring(5, 2)
+                        Dim day As String = Node_Start_date.Substring(8, 2)
+                        Node_Start_date = day & "/" & month & "/" & year
 
-                    ' The invariant culture keeps the dd/MM/yyyy parse the same on every system
-                    ' locale.
-                    Dim My_Node_Start_date = DateTime.ParseExact(Node_Start_date, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
-                    dtp_node_start_date.Value = My_Node_Start_date
+                        ' The invariant culture keeps the dd/MM/yyyy parse the same on every system
+                        ' locale.
+                        Dim My_Node_Start_date = DateTime.ParseExact(Node_Start_date, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
+                        dtp_node_start_date.Value = My_Node_Start_date
+                    End If
 
 
                     Dim Node_Completion_date As String = mySqlReader("Node_Completion_date").ToString()
-                    Dim year2 As String = Node_Completion_date.Substring(0, 4)
-                    Dim month2 As String = Node_Completion_date.Substring(5, 2)
-                    Dim day2 As String = Node_Completion_date.Substring(8, 2)
-                    Node_Completion_date = day2 & "/" & month2 & "/" & year2
-                    Dim My_Node_Completion_date = DateTime.ParseExact(Node_Completion_date, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
-                    dtp_node_completion_date.Value = My_Node_Completion_date
+                    If Node_Completion_date.Length >= 10 Then
+                        Dim year2 As String = Node_Completion_date.Substring(0, 4)
+                        Dim month2 As String = Node_Completion_date.Substring(5, 2)
+                        Dim day2 As String = Node_Completion_date.Substring(8, 2)
+                        Node_Completion_date = day2 & "/" & month2 & "/" & year2
+                        Dim My_Node_Completion_date = DateTime.ParseExact(Node_Completion_date, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
+                        dtp_node_completion_date.Value = My_Node_Completion_date
+                    End If
 
 
                     tbx_node_project_name.Text = mySqlReader("Node_Project_Name").ToString

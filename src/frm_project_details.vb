@@ -52,26 +52,29 @@ Public Class frm_project_details
                     rtbx_remarks_2.Text = projectReader("Project_remarks_2").ToString
 
                     ' Positions 0-3, 5-6 and 8-9 are read as year, month and day, so the text must
-                    ' start in yyyy-MM-dd form; a shorter string throws
-                    ' ArgumentOutOfRangeException, which the MySqlException handler below does not
-                    ' catch.
+                    ' start in yyyy-MM-dd form; a shorter string, such as a NULL column, leaves the
+                    ' picker as it is.
                     Dim TempDateString_3 As String
                     TempDateString_3 = projectReader("Project_Start_date").ToString
-                    Dim TempYearStringPos_3 = TempDateString_3.Substring(0, 4)
-                    Dim TempMonthStringPos_3 = TempDateString_3.Substring(5, 2)
-                    Dim TempDayStringPos_3 = TempDateString_3.Substring(8, 2)
-                    TempDateString_3 = TempDayStringPos_3 & "/" & TempMonthStringPos_3 & "/" & TempYearStringPos_3
-                    Dim converteddate_3 As DateTime = DateTime.ParseExact(TempDateString_3, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    dtp_project_start_date.Value = converteddate_3
+                    If TempDateString_3.Length >= 10 Then
+                        Dim TempYearStringPos_3 = TempDateString_3.Substring(0, 4)
+                        Dim TempMonthStringPos_3 = TempDateString_3.Substring(5, 2)
+                        Dim TempDayStringPos_3 = TempDateString_3.Substring(8, 2)
+                        TempDateString_3 = TempDayStringPos_3 & "/" & TempMonthStringPos_3 & "/" & TempYearStringPos_3
+                        Dim converteddate_3 As DateTime = DateTime.ParseExact(TempDateString_3, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        dtp_project_start_date.Value = converteddate_3
+                    End If
 
                     Dim TempDateString_4 As String
                     TempDateString_4 = projectReader("Project_Completion_date").ToString
-                    Dim TempYearStringPos_4 = TempDateString_4.Substring(0, 4)
-                    Dim TempMonthStringPos_4 = TempDateString_4.Substring(5, 2)
-                    Dim TempDayStringPos_4 = TempDateString_4.Substring(8, 2)
-                    TempDateString_4 = TempDayStringPos_4 & "/" & TempMonthStringPos_4 & "/" & TempYearStringPos_4
-                    Dim converteddate_4 As DateTime = DateTime.ParseExact(TempDateString_4, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    dtp_project_completion_date.Value = converteddate_4
+                    If TempDateString_4.Length >= 10 Then
+                        Dim TempYearStringPos_4 = TempDateString_4.Substring(0, 4)
+                        Dim TempMonthStringPos_4 = TempDateString_4.Substring(5, 2)
+                        Dim TempDayStringPos_4 = TempDateString_4.Substring(8, 2)
+                        TempDateString_4 = TempDayStringPos_4 & "/" & TempMonthStringPos_4 & "/" & TempYearStringPos_4
+                        Dim converteddate_4 As DateTime = DateTime.ParseExact(TempDateString_4, "dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                        dtp_project_completion_date.Value = converteddate_4
+                    End If
 
 
 

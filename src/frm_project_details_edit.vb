@@ -46,25 +46,29 @@ Public Class frm_project_details_edit
 
                     Dim convertdatefromdb_startdate As String
                     ' The date text is sliced by position, taking the year at 0-3, the month at
-                    ' 5-6 and the day at 8-9, so it must begin yyyy?MM?dd. Shorter text throws
-                    ' from Substring, and text that doesn't parse throws from ParseExact. Neither
-                    ' is a MySqlException, so the catch below doesn't handle them.
+                    ' 5-6 and the day at 8-9, so it must begin yyyy?MM?dd. Shorter text, such
+                    ' as a NULL column, leaves the picker as it is, and text that doesn't parse
+                    ' throws from ParseExact, which the catch below doesn't handle.
                     convertdatefromdb_startdate = (dbreader.Item("Project_Start_date")).ToString
-                    Dim convertdatefromdb_st_year_startdate As String = convertdatefromdb_startdate.Substring(0, 4)
-                    Dim convertdateformdb_st_month_startdate As String = convertdatefromdb_startdate.Substring(5, 2)
-                    Dim convertdateformdb_st_day_startdate As String = convertdatefromdb_startdate.Substring(8, 2)
-                    ' Rebuilt as dd/MM/yyyy so that it matches the ParseExact pattern on the next
-                    ' line.
-                    convertdatefromdb_startdate = convertdateformdb_st_day_startdate & "/" & convertdateformdb_st_month_startdate & "/" & convertdatefromdb_st_year_startdate
-                    dtp_project_start_date.Value = Date.ParseExact(convertdatefromdb_startdate, "dd/MM/yyyy", Globalization.DateTimeFormatInfo.InvariantInfo)
+                    If convertdatefromdb_startdate.Length >= 10 Then
+                        Dim convertdatefromdb_st_year_startdate As String = convertdatefromdb_startdate.Substring(0, 4)
+                        Dim convertdateformdb_st_month_startdate As String = convertdatefromdb_startdate.Substring(5, 2)
+                        Dim convertdateformdb_st_day_startdate As String = convertdatefromdb_startdate.Substring(8, 2)
+                        ' Rebuilt as dd/MM/yyyy so that it matches the ParseExact pattern on the next
+                        ' line.
+                        convertdatefromdb_startdate = convertdateformdb_st_day_startdate & "/" & convertdateformdb_st_month_startdate & "/" & convertdatefromdb_st_year_startdate
+                        dtp_project_start_date.Value = Date.ParseExact(convertdatefromdb_startdate, "dd/MM/yyyy", Globalization.DateTimeFormatInfo.InvariantInfo)
+                    End If
 
                     Dim convertdatefromdb_completiondate As String
                     convertdatefromdb_completiondate = (dbreader.Item("Project_Completion_date")).ToString
-                    Dim convertdatefromdb_st_year_completiondate As String = convertdatefromdb_completiondate.Substring(0, 4)
-                    Dim convertdateformdb_st_month_completiondate As String = convertdatefromdb_completiondate.Substring(5, 2)
-                    Dim convertdateformdb_st_day_completiondate As String = convertdatefromdb_completiondate.Substring(8, 2)
-                    convertdatefromdb_completiondate = convertdateformdb_st_day_completiondate & "/" & convertdateformdb_st_month_completiondate & "/" & convertdatefromdb_st_year_completiondate
-                    dtp_project_completion_date.Value = Date.ParseExact(convertdatefromdb_completiondate, "dd/MM/yyyy", Globalization.DateTimeFormatInfo.InvariantInfo)
+                    If convertdatefromdb_completiondate.Length >= 10 Then
+                        Dim convertdatefromdb_st_year_completiondate As String = convertdatefromdb_completiondate.Substring(0, 4)
+                        Dim convertdateformdb_st_month_completiondate As String = convertdatefromdb_completiondate.Substring(5, 2)
+                        Dim convertdateformdb_st_day_completiondate As String = convertdatefromdb_completiondate.Substring(8, 2)
+                        convertdatefromdb_completiondate = convertdateformdb_st_day_completiondate & "/" & convertdateformdb_st_month_completiondate & "/" & convertdatefromdb_st_year_completiondate
+                        dtp_project_completion_date.Value = Date.ParseExact(convertdatefromdb_completiondate, "dd/MM/yyyy", Globalization.DateTimeFormatInfo.InvariantInfo)
+                    End If
                     dbreader.Close()
                 End If
                 dbconneciton.Close()

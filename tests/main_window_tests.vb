@@ -34,4 +34,28 @@ Public Class main_window_tests
                                            End Sub)
         Assert.Empty(shown)
     End Sub
+
+    <Theory>
+    <InlineData("mnu_project", "mnu_project_details", "P1")>
+    <InlineData("mnu_project", "mnu_project_details_edit", "P1")>
+    <InlineData("mnu_node", "mnu_node_details", "P1/N1")>
+    <InlineData("mnu_node", "mnu_node_details_edit", "P1/N1")>
+    <InlineData("mnu_node", "mnu_node_delete", "P1/N1")>
+    <InlineData("mnu_hazopid", "mnu_hazopid_details", "P1/N1/H1")>
+    <InlineData("mnu_hazopid", "mnu_hazopid_details_edit", "P1/N1/H1")>
+    <InlineData("mnu_hazopid", "mnu_hazopid_delete", "P1/N1/H1")>
+    <InlineData("mnu_hazopid", "mnu_hazopid_copy_revise", "P1/N1/H1")>
+    Public Sub a_screen_opens_a_row_that_has_no_dates_stored(menu As String, command As String, path As String)
+        signed_in()
+        add_study_rows()
+        sql("UPDATE table2 SET Project_Start_date = NULL, Project_Completion_date = NULL")
+        sql("UPDATE table3 SET Node_Start_date = NULL, Node_Completion_date = NULL")
+        sql("UPDATE table4 SET review_date_hazop = NULL")
+        Dim shown As List(Of String) = run(Sub()
+                                               pick(path.Split("/"c))
+                                               CType(forms.hazop_main.mns_main.Items(menu), ToolStripMenuItem).DropDownItems(command).PerformClick()
+                                               Assert.Equal("frm_" & command.Substring(4), forms.hazop_main.ActiveMdiChild.Name, ignoreCase:=True)
+                                           End Sub)
+        Assert.Empty(shown)
+    End Sub
 End Class
