@@ -98,10 +98,12 @@ Public Class frm_login
                                     End If
                                 Catch ex As MySqlException
                                     MessageBox.Show(ex.Message)
+                                    Exit Sub
                                 Finally
                                     MysqlConn.Dispose()
                                 End Try
 
+                                MysqlConn = New MySqlConnection(connection_string)
                                 Try
                                     MysqlConn.Open()
                                     Dim query_2 As String
@@ -126,6 +128,7 @@ Public Class frm_login
                                     End If
                                 Catch ex As MySqlException
                                     MessageBox.Show(ex.Message)
+                                    Exit Sub
                                 Finally
                                     MysqlConn.Dispose()
                                 End Try
@@ -288,7 +291,7 @@ Public Class frm_login
                     cmd1.Parameters.AddWithValue("@c1", global_variables.user_email_address)
 
                     cmd1.Parameters.AddWithValue("@c2", todaysDates)
-                    Dim time As String = TimeOfDay.ToString("hh:mm:ss")
+                    Dim time As String = TimeOfDay.ToString("HH:mm:ss")
                     cmd1.Parameters.AddWithValue("@c3", time)
                     cmd1.Parameters.AddWithValue("@c4", "Null")
                     cmd1.Parameters.AddWithValue("@c5", "Null")
@@ -431,12 +434,14 @@ Public Class frm_login
                         myEmailMessage.Body = "This is Your one-time Verification code for PHAMaster - Hazop software  " & random_value1
                         Dim SMTPServer As New SmtpClient("smtpout.secureserver.net")
                         SMTPServer.EnableSsl = True
-                        SMTPServer.Credentials = New System.Net.NetworkCredential("admin@hazop-mail.example", "<smtp-password>")
+                        SMTPServer.Credentials = New System.Net.NetworkCredential("admin@hazop-mail.example", System.Configuration.ConfigurationManager.AppSettings("smtp_password"))
                         SMTPServer.Port = 587
                         SMTPServer.Send(myEmailMessage)
+                        SMTPServer.Dispose()
+                        myEmailMessage.Dispose()
                         Label4.Visible = False
                         MsgBox(" Verification Code generated and sent Successfully", MsgBoxStyle.Information, "Hazop Software - Alert Message")
-                    Catch ex As MySqlException
+                    Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     Finally
                     End Try
@@ -719,7 +724,7 @@ Public Class frm_login
 
 
                     cmd1.Parameters.AddWithValue("@c4", upper_most_instance_of_before_last_execution_crash_login_date_info)
-                    Dim time As String = TimeOfDay.ToString("hh:mm:ss")
+                    Dim time As String = TimeOfDay.ToString("HH:mm:ss")
                     cmd1.Parameters.AddWithValue("@c5", time)
                     cmd1.Parameters.AddWithValue("@c6", global_variables.host_name)
                     cmd1.Parameters.AddWithValue("@c7", global_variables.user_ip_address)

@@ -48,4 +48,15 @@ Public Class generate_code_tests
         Assert.Equal("0", sql("SELECT verification_code FROM tbl_hazop_user_login").Rows(0)(0))
         Assert.Equal(mails_before, Directory.GetFiles(maildir).Length)
     End Sub
+
+    <Fact>
+    Public Sub generate_code_reports_a_mail_server_that_cannot_be_reached()
+        new_database()
+        Process.Start("pkill", "-f mail_server.py").WaitForExit()
+        Try
+            Assert.Equal({": Message could not be sent."}, generate_code(user, session))
+        Finally
+            Process.Start("bash", Path.Combine(AppContext.BaseDirectory, "../../../../stubs/mail_server.sh")).WaitForExit()
+        End Try
+    End Sub
 End Class
