@@ -298,11 +298,11 @@ Public Class frm_hazopid_details_edit
             End Using
         Catch ex As MySqlException
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
 
         End Try
-        ' This runs after the Try block whether or not the update raised an exception. The form
-        ' closes and the project list reopens either way.
+        ' A failed update has left the form open above, with the edits, so the user can retry.
         Me.Close()
         frm_1_open_project.MdiParent = hazop_main
         frm_1_open_project.Show()

@@ -237,8 +237,8 @@ Public Class frm_hazopid_delete
 
     ''' <summary>
     ''' Deletes run in this order: the study entry in table4, its actions in table5, then its tree
-    ''' entry in table1. A MySqlException in the first block is reported, but the table1 delete
-    ''' below is still attempted.
+    ''' entry in table1. A MySqlException in the first block is reported and stops the delete
+    ''' there, with this form still open.
     ''' </summary>
     Private Sub btn_delete_Click(sender As Object, e As EventArgs) Handles btn_delete.Click
 
@@ -283,6 +283,7 @@ Public Class frm_hazopid_delete
 
         Catch ex As MySqlException
             MessageBox.Show(ex.Message)
+            Exit Sub
 
         End Try
 

@@ -107,6 +107,7 @@ Public Class frm_node_add
         Try
             Using cn As New MySqlConnection(connection_string)
                 cn.Open()
+                Dim node_insert As MySqlTransaction = cn.BeginTransaction()
                 Using cmd As MySqlCommand = cn.CreateCommand()
                     cmd.CommandText = ("Insert into table3(Node_Name,Node_Description,Node_Design_Intent,Node_Team_Members,Node_Start_date,Node_Completion_date,Node_Project_Name,Node_dwg_and_doc,Node_remarks_1,Node_remarks_2,user_email_address) values (@c1,@c2,@c3,@c4,@c5,@c6,@c7,@c8,@c9,@c10,@c11)")
                     cmd.Parameters.AddWithValue("@c1", tbx_node_name.Text)
@@ -142,10 +143,11 @@ Public Class frm_node_add
                     cmd.Parameters.AddWithValue("@c11", user_email_address)
                     cmd.ExecuteNonQuery()
                 End Using
-                cn.Close()
-                ' Runs only after the table3 insert has succeeded. It uses its own connection with
-                ' no transaction, so if it fails the table3 row stays.
+                ' Runs only after the table3 insert has succeeded, on its own connection. The
+                ' table3 row is committed only after it, so if it fails no table3 row stays.
                 Call table_1_data_entry()
+                node_insert.Commit()
+                cn.Close()
                 MsgBox(" Data Inserted ", MsgBoxStyle.Information, "Hazop Software - Alert Message")
                 Me.Close()
                 frm_1_open_project.MdiParent = hazop_main

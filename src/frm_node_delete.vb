@@ -105,8 +105,8 @@ Public Class frm_node_delete
     Private Sub btn_delete_Click(sender As Object, e As EventArgs) Handles btn_delete.Click
 
         ' Each delete runs on its own connection with no shared transaction. A failure part-way
-        ' leaves the earlier deletes in place. If table3 fails, table5 is skipped, but table4 and
-        ' table1 still run.
+        ' leaves the earlier deletes in place and stops before the later ones, with this form
+        ' still open, so the delete can be run again.
         Try
             Using conn = New MySqlConnection(connection_string)
                 'Deleting the record Based on the node name and project name in table 3
@@ -136,12 +136,11 @@ Public Class frm_node_delete
 
         Catch ex As MySqlException
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
 
         End Try
 
-        ' This is a separate Try, so hazard rows are still removed after an error in the block
-        ' above.
         Try
             Using conn = New MySqlConnection(connection_string)
                 'deleting the Hazop record for the node chosen
@@ -156,6 +155,7 @@ Public Class frm_node_delete
             End Using
         Catch ex As MySqlException
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
 
         End Try
@@ -170,8 +170,7 @@ Public Class frm_node_delete
                 cmd.Parameters.AddWithValue("@email", user_email_address)
                 cmd.ExecuteNonQuery()
                 conn.Close()
-                ' Shown whenever the table1 delete returns, even if an earlier block already
-                ' reported an error.
+                ' Shown only when every delete has succeeded.
                 MsgBox("Node and associated HazopID's / ActionID's Deleted", MsgBoxStyle.Information, "Hazop Software - Alert Message")
             End Using
         Catch ex As MySqlException

@@ -159,11 +159,11 @@ Public Class frm_node_details_edit
             End Using
         Catch ex As MySqlException
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
 
         End Try
-        ' This message also appears after a caught MySqlException. The form then closes either
-        ' way.
+        ' After a caught MySqlException the form stays open with the edits, so the user can retry.
         MsgBox(" Data Updated", MsgBoxStyle.Information, "Hazop Software - Alert Message")
 
         Me.Close()

@@ -126,10 +126,11 @@ Public Class frm_project_details_edit
             End Using
         Catch myerror As MySqlException
             MessageBox.Show(myerror.Message)
+            Exit Sub
         Finally
         End Try
 
-        ' This runs after the Try, so the list is reopened even when the update raised an error.
+        ' A failed update has left the form open above, with the edits, so the user can retry.
         Me.Close()
         ' The list form is made an MDI child of hazop_main each time before it is shown.
         frm_1_open_project.MdiParent = hazop_main
