@@ -176,6 +176,7 @@ Public Class frm_hazopid_add
         Try
             Using conn As New MySqlConnection(connection_string)
                 conn.Open()
+                Dim hazopid_insert As MySqlTransaction = conn.BeginTransaction()
                 Using Command4 As MySqlCommand = conn.CreateCommand
                     ' The 32 columns and the @c1..@c32 values pair by position. Adding or moving a
                     ' column means renumbering the parameters to match.
@@ -247,11 +248,11 @@ Public Class frm_hazopid_add
                     Command4.ExecuteNonQuery()
 
                 End Using
-                conn.Close()
                 ' Runs only after the table4 insert has succeeded, on its own connection. If this
-                ' insert fails, its error is shown inside the call and the table4 row stays, so
-                ' "Data Inserted" still appears.
+                ' insert fails, its error is shown below and the table4 row is not committed.
                 Call table_1_data_entry()
+                hazopid_insert.Commit()
+                conn.Close()
 
                 MsgBox("Data Inserted", MsgBoxStyle.Information, "Hazop Software - Alert Message")
                 ' The project form is shown again as an MDI child of hazop_main, maximized, as on
@@ -296,7 +297,7 @@ Public Class frm_hazopid_add
                 conn.Close()
             End Using
         Catch ex As MySqlException
-            MessageBox.Show(ex.Message)
+            Throw
         Finally
 
         End Try

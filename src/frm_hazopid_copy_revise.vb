@@ -179,6 +179,7 @@ Public Class frm_hazopid_copy_revise
 
         Using conn As New MySqlConnection(connection_string)
             conn.Open()
+            Dim hazopid_insert As MySqlTransaction = conn.BeginTransaction()
             Using command As MySqlCommand = conn.CreateCommand
                 command.CommandText = "Insert into table4 (Hazop_ID_name,Classification_hazop,Description_hazop,Drawing_hazop,Team_members_hazop,review_date_hazop,guide_word_hazop,parameter_hazop,deviation_hazop,cause_hazop,consequence_hazop,present_control_hazop,comment_hazop,risk_hazop,sil_hazop,lop_hazop,Hazop_Project_Name,Hazop_Node_Name,Hazop_remarks_1,Hazop_remarks_2,Hazop_risk_freq_personnel,Hazop_risk_severity_personnel,Hazop_risk_ranking_personnel,Hazop_risk_freq_assets,Hazop_risk_severity_assets,Hazop_risk_ranking_assets,Hazop_risk_freq_env,Hazop_risk_severity_env,Hazop_risk_ranking_env,Hazop_item_identification,user_email_address,guideword_parameter) Values (@c1,@c2,@c3,@c4,@c5,@c6,@c7,@c8,@c9,@c10,@c11,@c12,@c13,@c14,@c15,@c16,@c17,@c18,@c19,@c20,@c21,@c22,@c23,@c24,@c25,@c26,@c27,@c28,@c29,@c30,@c31,@c32)"
                 command.Parameters.AddWithValue("@c1", tbx_hazop_id.Text)
@@ -232,11 +233,12 @@ Public Class frm_hazopid_copy_revise
 
                 command.ExecuteNonQuery()
             End Using
-            conn.Close()
 
-            ' This runs only after the table4 insert has returned. It uses its own connection, so
-            ' an exception here leaves the new table4 row in place without its table1 entry.
+            ' This runs only after the table4 insert has returned. It uses its own connection, and
+            ' the table4 row is committed only after it, so an exception here leaves no table4 row.
             table_1_data_entry()
+            hazopid_insert.Commit()
+            conn.Close()
 
             MsgBox("Data Inserted", MsgBoxStyle.Information, "Hazop Software - Alert Message")
 

@@ -116,7 +116,7 @@ Public Class frm_project_add
                 Connect.Close()
             End Using
         Catch ex As MySqlException
-            MessageBox.Show(ex.Message)
+            Throw
         Finally
         End Try
 #End Region
@@ -189,6 +189,7 @@ Public Class frm_project_add
                 Try
                     Using Connect As New MySqlConnection(connection_string)
                         Connect.Open()
+                        Dim project_insert As MySqlTransaction = Connect.BeginTransaction()
 
                         Using Command As MySqlCommand = Connect.CreateCommand()
 
@@ -229,10 +230,11 @@ Public Class frm_project_add
                             'writing data in table 1
                         End Using
 
-                        Connect.Close()
                         ' Table1 is written only after the table2 insert returned without an
-                        ' exception.
+                        ' exception, and the table2 row is committed only once table1 is written.
                         table_1_data_entry()
+                        project_insert.Commit()
+                        Connect.Close()
 
                         MsgBox("Data Inserted ", MsgBoxStyle.Information, "Hazop Software - Alert Message")
 
