@@ -45,21 +45,14 @@ Public Class chart_tests
         Return rows.Concat({"legend " & (pixel_at(screen, New Point(460, 140)) = Color.Red.ToArgb())}).ToArray()
     End Function
 
+    ''' <summary>The commands of the Analytics menu's fourteen pie charts.</summary>
+    Public Shared ReadOnly Property charts As IEnumerable(Of Object()) =
+        {"guideword", "parameter", "guideword_parameter", "before_recom_like", "before_recom_cons", "before_recom_rr", "after_recom_like",
+         "after_recom_cons", "after_recom_rr", "after_consequence_like", "after_consequence_cons", "after_consequence_rr", "priority", "status"}.
+        Select(Function(chart) New Object() {"mnu_graph_output_" & chart})
+
     <Theory>
-    <InlineData("mnu_graph_output_guideword")>
-    <InlineData("mnu_graph_output_parameter")>
-    <InlineData("mnu_graph_output_guideword_parameter")>
-    <InlineData("mnu_graph_output_before_recom_like")>
-    <InlineData("mnu_graph_output_before_recom_cons")>
-    <InlineData("mnu_graph_output_before_recom_rr")>
-    <InlineData("mnu_graph_output_after_recom_like")>
-    <InlineData("mnu_graph_output_after_recom_cons")>
-    <InlineData("mnu_graph_output_after_recom_rr")>
-    <InlineData("mnu_graph_output_after_consequence_like")>
-    <InlineData("mnu_graph_output_after_consequence_cons")>
-    <InlineData("mnu_graph_output_after_consequence_rr")>
-    <InlineData("mnu_graph_output_priority")>
-    <InlineData("mnu_graph_output_status")>
+    <MemberData(NameOf(charts))>
     Public Sub chart_counts_the_selected_projects_rows_by_value(command As String)
         add_chart_rows()
         Dim shown As List(Of String) = run(Sub()
@@ -74,20 +67,7 @@ Public Class chart_tests
     End Sub
 
     <Theory>
-    <InlineData("mnu_graph_output_guideword")>
-    <InlineData("mnu_graph_output_parameter")>
-    <InlineData("mnu_graph_output_guideword_parameter")>
-    <InlineData("mnu_graph_output_before_recom_like")>
-    <InlineData("mnu_graph_output_before_recom_cons")>
-    <InlineData("mnu_graph_output_before_recom_rr")>
-    <InlineData("mnu_graph_output_after_recom_like")>
-    <InlineData("mnu_graph_output_after_recom_cons")>
-    <InlineData("mnu_graph_output_after_recom_rr")>
-    <InlineData("mnu_graph_output_after_consequence_like")>
-    <InlineData("mnu_graph_output_after_consequence_cons")>
-    <InlineData("mnu_graph_output_after_consequence_rr")>
-    <InlineData("mnu_graph_output_priority")>
-    <InlineData("mnu_graph_output_status")>
+    <MemberData(NameOf(charts))>
     <InlineData("mnu_analytics_single_criteria_actionid")>
     Public Sub chart_draws_an_empty_value_and_an_eleventh_then_clears_when_nothing_is_counted(command As String)
         add_chart_rows(Nothing, "V1", "V2", "V3", "V4", "V5", "V6", "V7", "V8", "V9")
