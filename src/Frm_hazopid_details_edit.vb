@@ -14,7 +14,7 @@ Public Class frm_hazopid_details_edit
     ''' Sets up a borderless maximised window and fills the fixed pick lists. It then loads the
     ''' selected entry into every tab.
     ''' </summary>
-    Private Sub frm_hazop_edit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_hazopid_details_edit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'To maximise the Form
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0)

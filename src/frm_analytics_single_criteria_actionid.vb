@@ -10,7 +10,7 @@ Public Class frm_analytics_single_criteria_actionid
     Private pos As Integer
 
 
-    Private Sub frm_analytics_severity_before_action_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_analytics_single_criteria_actionid_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The order of these items sets the SelectedIndex values that btn_generate_Click maps to
         ' column names, so any change here must match those three checks.

@@ -11,7 +11,7 @@ Public Class frm_graph_output_after_consequence_cons
     ''' <summary>
     ''' Places the window at the top-left without a border, then maximizes it.
     ''' </summary>
-    Private Sub frm_node_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_graph_output_after_consequence_cons_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0)
         Me.Width = 1300
@@ -30,7 +30,7 @@ Public Class frm_graph_output_after_consequence_cons
     ''' <summary>
     ''' Closes this window and shows the open-project window again as an MDI child of hazop_main.
     ''' </summary>
-    Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
         Me.Close()
 
         frm_1_open_project.MdiParent = hazop_main

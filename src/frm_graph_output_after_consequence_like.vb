@@ -4,7 +4,7 @@ Public Class frm_graph_output_after_consequence_like
     Dim rd As New Random(255)
     Dim Arr As New ArrayList
     Dim pos As Integer
-    Private Sub frm_node_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_graph_output_after_consequence_like_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Replaces the designer's centred position and size with a borderless, maximised window.
         Me.StartPosition = FormStartPosition.Manual
@@ -22,7 +22,7 @@ Public Class frm_graph_output_after_consequence_like
 
     End Sub
 
-    Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
         Me.Close()
         frm_1_open_project.MdiParent = hazop_main
         frm_1_open_project.Show()

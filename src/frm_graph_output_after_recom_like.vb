@@ -6,7 +6,7 @@ Public Class frm_graph_output_after_recom_like
     Dim Arr_1 As ArrayList = New ArrayList()
     Dim pos As Integer
 
-    Private Sub frm_node_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_graph_output_after_recom_like_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0)
         Me.Width = 1300
@@ -21,7 +21,7 @@ Public Class frm_graph_output_after_recom_like
         Me.Refresh()
     End Sub
 
-    Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
         Me.Close()
         frm_1_open_project.MdiParent = hazop_main
         frm_1_open_project.Show()

@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Public Class frm_graph_output_after_recom_rr
     Dim rd As System.Random = New System.Random(255)
 
-    Private Sub frm_node_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_graph_output_after_recom_rr_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0)
@@ -22,7 +22,7 @@ Public Class frm_graph_output_after_recom_rr
         Me.Refresh()
 
     End Sub
-    Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
         Me.Close()
 
         frm_1_open_project.MdiParent = hazop_main

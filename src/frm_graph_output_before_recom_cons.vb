@@ -9,7 +9,7 @@ Public Class frm_graph_output_before_recom_cons
     Dim Arr_1 As New ArrayList()
     Dim pos As Integer
 
-    Private Sub frm_node_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_graph_output_before_recom_cons_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0) 'default loaction
         Me.Width = 1300 'default width
@@ -25,7 +25,7 @@ Public Class frm_graph_output_before_recom_cons
     End Sub
 
 
-    Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
         Me.Close()
         ' Closing returns to the project screen as an MDI child of the main window.
         frm_1_open_project.MdiParent = hazop_main

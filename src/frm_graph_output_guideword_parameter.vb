@@ -6,7 +6,7 @@ Public Class frm_graph_output_guideword_parameter
     Private Arr_1 As New ArrayList
     Private pos As Integer
 
-    Private Sub frm_node_details_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frm_graph_output_guideword_parameter_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0)
         Me.Width = 1300
@@ -26,7 +26,7 @@ Public Class frm_graph_output_guideword_parameter
 
     End Sub
 
-    Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
         Me.Close()
         frm_1_open_project.MdiParent = hazop_main
         frm_1_open_project.Show()

@@ -4,7 +4,7 @@ Imports System.Drawing.Imaging
 Public Class frm_graph_output_priority
 
     Dim rd As New Random(255)
-    Private Sub frm_node_details_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frm_graph_output_priority_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Location is only honoured with Manual, replacing the designer's CenterScreen.
         Me.StartPosition = FormStartPosition.Manual 'Pick Location
         Me.Location = New Point(0, 0) ' Pick Location Top Left of the screen
@@ -21,7 +21,7 @@ Public Class frm_graph_output_priority
         Me.Refresh() 'Apply change    
     End Sub
 
-    Private Sub Bnt_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
         Me.Close()
         frm_1_open_project.MdiParent = hazop_main
         frm_1_open_project.Show()

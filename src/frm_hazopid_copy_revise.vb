@@ -13,7 +13,7 @@ Public Class frm_hazopid_copy_revise
 
     End Sub
 
-    Private Sub frm_hazopid_add_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frm_hazopid_copy_revise_Load(sender As Object, e As EventArgs) Handles Me.Load
         frm_user_login_status_checking.user_login_status_checking()
         ' Manual start position lets the Location below take effect instead of the designer's
         ' CenterScreen.

@@ -19,7 +19,7 @@ Public Class frm_hazopid_delete
 
     End Sub
 
-    Private Sub frm_hazopid_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_hazopid_delete_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' These settings replace the designer's centred, fixed-border window with a borderless one
         ' at the top-left. The form is maximised later, after the login status check.
         Me.StartPosition = FormStartPosition.Manual

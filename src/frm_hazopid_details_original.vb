@@ -13,7 +13,7 @@ Public Class frm_hazopid_details_original
     End Sub
 
 
-    Private Sub frm_hazopid_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_hazopid_details_original_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' These settings override the designer's centred, bordered window. With the border and
         ' control box removed, the Cancel button is the only way provided to leave the screen.
         Me.StartPosition = FormStartPosition.Manual

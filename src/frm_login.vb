@@ -340,7 +340,7 @@ Public Class frm_login
         Next
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btn_generate_code.Click
+    Private Sub btn_generate_code_Click(sender As Object, e As EventArgs) Handles btn_generate_code.Click
         Label4.Visible = True
         Try
             If tbx_email_address.Text = "" Or tbx_session_code.Text = "" Then

@@ -24,7 +24,7 @@ Public Class frm_node_add
     ''' Checks every character against allowedstring and clears the whole name at the first one not
     ''' listed. An empty name passes, because the loop never runs.
     ''' </summary>
-    Private Sub TextBox1_Leave(sender As Object, e As EventArgs) Handles tbx_node_name.Leave
+    Private Sub tbx_node_name_Leave(sender As Object, e As EventArgs) Handles tbx_node_name.Leave
         ' if using special characters then add it in the allowedstring variable 
         Dim allowedstring As String = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789_.-"
         Dim original_string As String = tbx_node_name.Text
@@ -42,13 +42,13 @@ Public Class frm_node_add
     ''' Ctrl+V inserts the clipboard text at SelectionStart. Handled stops the control from running
     ''' its own paste as well.
     ''' </summary>
-    Private Sub RichTextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_node_team_members.KeyDown
+    Private Sub rtbx_node_team_members_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_node_team_members.KeyDown
         If (e.Control = True) AndAlso (e.KeyCode = Keys.V) Then
             rtbx_node_team_members.Text = rtbx_node_team_members.Text.Insert(rtbx_node_team_members.SelectionStart, Clipboard.GetText)
             e.Handled = True
         End If
     End Sub
-    Private Sub Rtbx_node_dwg_and_doc_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_node_dwg_and_doc.KeyDown
+    Private Sub rtbx_node_dwg_and_doc_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_node_dwg_and_doc.KeyDown
         If (e.Control = True) AndAlso (e.KeyCode = Keys.V) Then
             rtbx_node_dwg_and_doc.Text = rtbx_node_dwg_and_doc.Text.Insert(rtbx_node_dwg_and_doc.SelectionStart, Clipboard.GetText)
             e.Handled = True

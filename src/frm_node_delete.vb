@@ -16,7 +16,7 @@ Public Class frm_node_delete
         frm_1_open_project.WindowState = FormWindowState.Maximized
     End Sub
 
-    Private Sub frm_node_details_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frm_node_delete_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Set the location of the form to the top left corner
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0)

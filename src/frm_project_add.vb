@@ -14,7 +14,7 @@ Public Class frm_project_add
     Private Command_2 As New MySqlCommand
 #End Region
 
-    Private Sub TextBox1_Leave(sender As Object, e As EventArgs) Handles tbx_project_name.Leave
+    Private Sub tbx_project_name_Leave(sender As Object, e As EventArgs) Handles tbx_project_name.Leave
         ' Allowed characters are ASCII letters, digits, underscore and hyphen; anything else,
         ' including spaces, is rejected.
         Dim global_text As String = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789_-"
@@ -37,7 +37,7 @@ Public Class frm_project_add
         Next
     End Sub
 
-    Private Sub RichTextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_project_desc.KeyDown
+    Private Sub rtbx_project_desc_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_project_desc.KeyDown
         ' Ctrl+V is handled here and the default paste suppressed, so only plain clipboard text
         ' goes in at the caret; rewriting Text also drops any formatting already in the box.
         If e.Control AndAlso e.KeyCode = Keys.V Then
@@ -45,19 +45,19 @@ Public Class frm_project_add
             e.Handled = True
         End If
     End Sub
-    Private Sub RichTextBox2_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_project_team_members.KeyDown
+    Private Sub rtbx_project_team_members_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_project_team_members.KeyDown
         If e.Control AndAlso e.KeyCode = Keys.V Then
             rtbx_project_team_members.Text = rtbx_project_team_members.Text.Insert(rtbx_project_team_members.SelectionStart, Clipboard.GetText)
             e.Handled = True
         End If
     End Sub
-    Private Sub Remarks_1_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_remarks_1.KeyDown
+    Private Sub rtbx_remarks_1_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_remarks_1.KeyDown
         If e.Control AndAlso e.KeyCode = Keys.V Then
             rtbx_remarks_1.Text = rtbx_remarks_1.Text.Insert(rtbx_remarks_1.SelectionStart, Clipboard.GetText)
             e.Handled = True
         End If
     End Sub
-    Private Sub Remarks_2_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_remarks_2.KeyDown
+    Private Sub rtbx_remarks_2_KeyDown(sender As Object, e As KeyEventArgs) Handles rtbx_remarks_2.KeyDown
         If e.Control AndAlso e.KeyCode = Keys.V Then
             rtbx_remarks_2.Text = rtbx_remarks_2.Text.Insert(rtbx_remarks_2.SelectionStart, Clipboard.GetText)
             e.Handled = True
