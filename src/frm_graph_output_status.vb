@@ -63,7 +63,7 @@ Public Class frm_graph_output_status
         Next
 
 
-        Dim currenPercent As Double = 0
+        Dim currentPercent As Double = 0
         Dim CurrentLeg As Integer = 130
 
         Dim colors() As Color = {Color.Red, Color.Yellow, Color.Blue, Color.Green, Color.Orange, Color.LightSkyBlue, Color.DeepPink, Color.White, Color.Aqua, Color.Black, Nothing}
@@ -74,7 +74,7 @@ Public Class frm_graph_output_status
 
             Using FillBrush As New SolidBrush(If(i < 10, colors(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 '绘制饼图
-                PieGraphic.FillPie(FillBrush, New Rectangle(PieLocation, PieSize), currenPercent * 360 / 100,
+                PieGraphic.FillPie(FillBrush, New Rectangle(PieLocation, PieSize), currentPercent * 360 / 100,
                                                                 (PiePercents(i) * 100 / total) * 360 / 100)
                 '绘制说明方块
                 PieGraphic.FillRectangle(FillBrush, 450, CurrentLeg, 20, 20)
@@ -85,9 +85,9 @@ Public Class frm_graph_output_status
                 CurrentLeg += 30
             End Using
 
-            ' currenPercent keeps each slice's share unrounded. For counts 1 and 2 (total 3), the
+            ' currentPercent keeps each slice's share unrounded. For counts 1 and 2 (total 3), the
             ' next slice starts at 120 degrees.
-            currenPercent += (PiePercents(i) * 100 / total)
+            currentPercent += (PiePercents(i) * 100 / total)
         Next
 
     End Sub

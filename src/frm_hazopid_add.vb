@@ -193,8 +193,8 @@ Public Class frm_hazopid_add
                     ' and 6. For example, "07-03-" followed by a year of 2024 becomes
                     ' "2024/03/07".
                     Dim today_date, v1, v2, v3 As String
-                    Dim strFORMART As String = ("dd-MM-yyyy")
-                    today_date = dtp_hazop_review_date.Value.ToString(strFORMART)
+                    Dim strFORMAT As String = ("dd-MM-yyyy")
+                    today_date = dtp_hazop_review_date.Value.ToString(strFORMAT)
                     v1 = today_date.Substring(0, 2) 'day
                     v2 = today_date.Substring(3, 2) 'month
                     v3 = today_date.Substring(6, 4) 'year

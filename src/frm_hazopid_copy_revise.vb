@@ -142,7 +142,7 @@ Public Class frm_hazopid_copy_revise
         ' This must run after every Items.Add above. The combo boxes are DropDownList, and setting
         ' Text on one only selects a value that is already in its list. Otherwise the box stays
         ' blank.
-        hazopid_data_loding()
+        hazopid_data_loading()
 
     End Sub
 
@@ -315,7 +315,7 @@ Public Class frm_hazopid_copy_revise
     ''' Fills the form from the table4 record that matches the selected project, node, HazopID and
     ''' user.
     ''' </summary>
-    Public Sub hazopid_data_loding()
+    Public Sub hazopid_data_loading()
 
         Dim rdr As MySqlDataReader
 

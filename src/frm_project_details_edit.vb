@@ -22,11 +22,11 @@ Public Class frm_project_details_edit
         ' The login status check runs before any database access.
         call  frm_user_login_status_checking.user_login_status_checking()
         Try
-            Using dbconneciton As New MySqlConnection(connection_string)
-                dbconneciton.Open()
+            Using dbconnection As New MySqlConnection(connection_string)
+                dbconnection.Open()
                 ' Both keys are needed because the same project name can exist under different
                 ' user email addresses.
-                Dim dbcommand = New MySqlCommand(" Select * from table2 Where Project_Name = @project_name And user_email_address = @user_email_address  ", dbconneciton)
+                Dim dbcommand = New MySqlCommand(" Select * from table2 Where Project_Name = @project_name And user_email_address = @user_email_address  ", dbconnection)
                 dbcommand.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
                 dbcommand.Parameters.AddWithValue("@user_email_address", user_email_address)
                 Dim dbreader = dbcommand.ExecuteReader
@@ -52,11 +52,11 @@ Public Class frm_project_details_edit
                     convertdatefromdb_startdate = (dbreader.Item("Project_Start_date")).ToString
                     If convertdatefromdb_startdate.Length >= 10 Then
                         Dim convertdatefromdb_st_year_startdate As String = convertdatefromdb_startdate.Substring(0, 4)
-                        Dim convertdateformdb_st_month_startdate As String = convertdatefromdb_startdate.Substring(5, 2)
-                        Dim convertdateformdb_st_day_startdate As String = convertdatefromdb_startdate.Substring(8, 2)
+                        Dim convertdatefromdb_st_month_startdate As String = convertdatefromdb_startdate.Substring(5, 2)
+                        Dim convertdatefromdb_st_day_startdate As String = convertdatefromdb_startdate.Substring(8, 2)
                         ' Rebuilt as dd/MM/yyyy so that it matches the ParseExact pattern on the next
                         ' line.
-                        convertdatefromdb_startdate = convertdateformdb_st_day_startdate & "/" & convertdateformdb_st_month_startdate & "/" & convertdatefromdb_st_year_startdate
+                        convertdatefromdb_startdate = convertdatefromdb_st_day_startdate & "/" & convertdatefromdb_st_month_startdate & "/" & convertdatefromdb_st_year_startdate
                         dtp_project_start_date.Value = Date.ParseExact(convertdatefromdb_startdate, "dd/MM/yyyy", Globalization.DateTimeFormatInfo.InvariantInfo)
                     End If
 
@@ -64,14 +64,14 @@ Public Class frm_project_details_edit
                     convertdatefromdb_completiondate = (dbreader.Item("Project_Completion_date")).ToString
                     If convertdatefromdb_completiondate.Length >= 10 Then
                         Dim convertdatefromdb_st_year_completiondate As String = convertdatefromdb_completiondate.Substring(0, 4)
-                        Dim convertdateformdb_st_month_completiondate As String = convertdatefromdb_completiondate.Substring(5, 2)
-                        Dim convertdateformdb_st_day_completiondate As String = convertdatefromdb_completiondate.Substring(8, 2)
-                        convertdatefromdb_completiondate = convertdateformdb_st_day_completiondate & "/" & convertdateformdb_st_month_completiondate & "/" & convertdatefromdb_st_year_completiondate
+                        Dim convertdatefromdb_st_month_completiondate As String = convertdatefromdb_completiondate.Substring(5, 2)
+                        Dim convertdatefromdb_st_day_completiondate As String = convertdatefromdb_completiondate.Substring(8, 2)
+                        convertdatefromdb_completiondate = convertdatefromdb_st_day_completiondate & "/" & convertdatefromdb_st_month_completiondate & "/" & convertdatefromdb_st_year_completiondate
                         dtp_project_completion_date.Value = Date.ParseExact(convertdatefromdb_completiondate, "dd/MM/yyyy", Globalization.DateTimeFormatInfo.InvariantInfo)
                     End If
                     dbreader.Close()
                 End If
-                dbconneciton.Close()
+                dbconnection.Close()
             End Using
         Catch myerror As MySqlException
             MessageBox.Show(myerror.Message)
@@ -100,9 +100,9 @@ Public Class frm_project_details_edit
         string_completiondate = scd_year & "/" & scd_month & "/" & scd_day
 
         Try
-            Using dbconneciton As New MySqlConnection(connection_string)
-                dbconneciton.Open()
-                Using dbcommand = dbconneciton.CreateCommand
+            Using dbconnection As New MySqlConnection(connection_string)
+                dbconnection.Open()
+                Using dbcommand = dbconnection.CreateCommand
                     ' The WHERE clause uses the same two keys as the load. Project_Name is never
                     ' updated, and its textbox is disabled and read-only.
                     dbcommand.CommandText = "UPDATE table2 SET Project_Description = @project_desc, Project_Plant_Name = @plant_name,Project_Plant_Location = @plant_location,Project_Team_Members = @team_members,Project_Start_Date = @start_date,Project_Completion_Date = @completion_date,Project_client_name = @client_name,Project_client_location = @client_location,Project_remarks_1 = @remarks_1,Project_remarks_2 = @remarks_2 Where Project_Name = @project_name And user_email_address = @user_email_address"
@@ -121,7 +121,7 @@ Public Class frm_project_details_edit
 
                     dbcommand.ExecuteNonQuery()
                 End Using
-                dbconneciton.Close()
+                dbconnection.Close()
                 MsgBox(" Data Updated", MsgBoxStyle.Information, "Hazop Software - Alert Message")
             End Using
         Catch myerror As MySqlException
