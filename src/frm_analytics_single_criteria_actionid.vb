@@ -71,11 +71,7 @@ Public Class frm_analytics_single_criteria_actionid
         Next
         If TotalSum = 0 Then Exit Sub
 
-        Dim TunutaPercent As Double = 0
 
-        For i As Integer = 0 To Arr.Count - 1
-            TunutaPercent = CSng(PiePercents(i) * 100 / TotalSum)
-        Next
 
 
         Dim SumFormer As Double = 0
@@ -272,11 +268,7 @@ Public Class frm_analytics_single_criteria_actionid
         Next
         If TotalSum = 0 Then Exit Sub
 
-        Dim TunutaPercent As Double = 0
 
-        For i As Integer = 0 To Arr.Count - 1
-            TunutaPercent = CSng(PiePercents(i) * 100 / TotalSum)
-        Next
 
 
         Dim SumFormer As Double = 0

@@ -64,10 +64,6 @@ Public Class frm_graph_output_after_consequence_cons
         Next
         If TotalPercent = 0 Then Exit Sub
 
-        Dim Array As Double = 0
-        For i As Integer = 0 To Arr.Count - 1
-            Array = CSng((PiePercents(i) * 100) / TotalPercent)
-        Next
 
         Dim x As Double = 0
         Dim y As Integer = 130

@@ -53,11 +53,6 @@ Public Class frm_graph_output_after_consequence_like
             mcount = mcount + PiePercents(i)
         Next
         If mcount = 0 Then Exit Sub
-        Dim dePer As Double
-        dePer = 0
-        For i As Integer = 0 To Arr.Count - 1
-            dePer = CSng((PiePercents(i) * 100) / mcount)
-        Next
 
         Dim nullPer As Double = 0
         ' Legend entries start at y=130 and move down 30 pixels per row.

@@ -54,10 +54,6 @@ Public Class frm_graph_output_after_consequence_rr
             pieSum += PiePercents(i)
         Next
         If pieSum = 0 Then Exit Sub
-        Dim realPercent As Double = 0
-        For i = 0 To Arr.Count - 1
-            realPercent = CSng(PiePercents(i) * 100 / pieSum)
-        Next
         Dim StartAngle As Double = 0
 
         ' Legend entries are 30 px apart from y = 130, so the third one is at y = 190.

@@ -47,7 +47,6 @@ Public Class frm_graph_output_after_recom_cons
     Public Sub DrawPieChart(PiePercents() As Integer, PieGraphic As Graphics, PieLocation As Point, PieSize As Size)
         Dim i As Integer
         Dim sum As Integer
-        Dim Total As Double
         Dim start As Double
         Dim H As Integer
 
@@ -75,11 +74,6 @@ Public Class frm_graph_output_after_recom_cons
         Next i
         If sum = 0 Then Exit Sub
 
-        ' Find the percentages.
-        Total = 0
-        For i = 0 To Arr.Count - 1
-            Total = CSng((PiePercents(i) * 100) / sum)
-        Next i
 
         ' start holds the running percent. With counts 1 and 2 (sum 3), the first slice sweeps
         ' 120° and the second slice begins at 120°.

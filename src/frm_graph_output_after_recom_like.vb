@@ -51,7 +51,6 @@ Public Class frm_graph_output_after_recom_like
     'Function: used to draw pie chart, and loop through arraylist
     Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
         Dim i, j, cnt As Integer
-        Dim r_percent As Double
         Dim x As Double
         Dim y As Integer
         Dim ArrCol(10) As Color
@@ -72,11 +71,7 @@ Public Class frm_graph_output_after_recom_like
         Next
         If cnt = 0 Then Exit Sub
 
-        r_percent = CInt(0) 'For the moment
 
-        For j = 0 To Arr.Count - 1
-            r_percent = CSng((PiePercents(j) * 100) / cnt)
-        Next
 
         x = 0
         y = 130

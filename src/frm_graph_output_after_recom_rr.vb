@@ -59,10 +59,6 @@ Public Class frm_graph_output_after_recom_rr
         Next
         If sum = 0 Then Exit Sub
 
-        Dim pospc As Double = 0
-        For i2 As Integer = 0 To Arr.Count - 1
-            pospc = CSng((PiePercents(i2) * 100) / sum)
-        Next
 
         Dim pos As Double = 0
         Dim yCoord As Integer = 130

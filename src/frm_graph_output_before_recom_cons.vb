@@ -58,10 +58,6 @@ Public Class frm_graph_output_before_recom_cons
         Next
         If amount = 0 Then Exit Sub
 
-        Dim ConvertPercent As Double = 0
-        For i = 0 To Arr.Count - 1
-            ConvertPercent = CSng((PiePercents(i) * 100) / amount)
-        Next
 
         Dim begin As Double = 0
         Dim y As Integer = 130 'Location of rectangle height percentage

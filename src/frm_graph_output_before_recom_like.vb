@@ -61,11 +61,7 @@ Public Class frm_graph_output_before_recom_like
             NodeCount = NodeCount + PiePercents(i)
         Next
         If NodeCount = 0 Then Exit Sub
-        Dim Percentage As Double = 0
 
-        For i = 0 To Arr.Count - 1
-            Percentage = CSng(PiePercents(i) * 100 / NodeCount)
-        Next
         Dim PieAngle As Double = 0
         Dim yTmp As Integer = 130
         ' Colours are assigned by row index, so the pie slice and its legend square share a

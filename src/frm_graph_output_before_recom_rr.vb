@@ -53,10 +53,6 @@ Public Class frm_graph_output_before_recom_rr
 		Next
 		If c = 0 Then Exit Sub
 
-		Dim total As Double = 0
-		For i = 0 To Arr.Count - 1
-			total = CSng((PiePercents(i) * 100) / c)  'This will define x%
-		Next
 
 		Dim startAngle As Double = 0
 

@@ -62,7 +62,6 @@ Public Class frm_graph_output_guideword
 
     Sub DrawPieChart(PiePercents() As Integer, PieGraphic As Graphics, PieLocation As Point, PieSize As Size)
         Dim total As Integer = 0
-        Dim i As Double
 
         For k As Integer = 0 To Arr.Count - 1
             total += PiePercents(k)
@@ -70,10 +69,6 @@ Public Class frm_graph_output_guideword
         If total = 0 Then Exit Sub
 
 
-        i = 0
-        For c As Integer = 0 To Arr.Count - 1
-            i = CSng(PiePercents(c) * 100 / total)
-        Next
 
         Dim beginAngle As Double = 0
         Dim LegY As Integer = 130

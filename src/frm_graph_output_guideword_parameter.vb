@@ -51,15 +51,10 @@ Public Class frm_graph_output_guideword_parameter
 
     Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As System.Drawing.Size)
         Dim SumTotal As Integer = 0
-        Dim trPercentage As Double
         For n = 0 To Arr.Count - 1
             SumTotal += PiePercents(n)
         Next
         If SumTotal = 0 Then Exit Sub
-        trPercentage = 0
-        For n = 0 To Arr.Count - 1
-            trPercentage = CSng((PiePercents(n) * 100) / SumTotal)
-        Next
 
         Dim lastangle As Double = 0
         Dim x As Integer = 450

@@ -46,7 +46,6 @@ Public Class frm_graph_output_parameter
 
     Public Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
         Dim TotalPercent As Integer = 0
-        Dim percent As Double
         Dim y As Double
         Dim x As Integer
         Dim colors() As Color
@@ -56,10 +55,6 @@ Public Class frm_graph_output_parameter
         Next
         If TotalPercent = 0 Then Exit Sub
 
-        percent = 0
-        For i = 0 To Arr.Count - 1
-            percent = CSng((PiePercents(i) * 100) / TotalPercent)
-        Next
 
         y = 0
         x = 130

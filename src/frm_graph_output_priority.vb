@@ -58,10 +58,6 @@ ByVal PieSize As Size)
         Next
         If Totals = 0 Then Exit Sub
 
-        Dim Pers As Double = 0
-        For loopAx As Integer = 0 To (Arr.Count - 1)
-            Pers = CSng((PiePercents(loopAx)) * 100 / Totals)
-        Next
 
         Dim PieStart As Double = 0
         Dim Value1 As Integer = 130

@@ -49,18 +49,13 @@ Public Class frm_graph_output_status
     End Sub
     Public Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
         Dim total As Integer = 0
-        Dim LoopV As Double
 
         For i As Integer = 0 To Arr.Count - 1
             total += PiePercents(i)
         Next
         If total = 0 Then Exit Sub
 
-        LoopV = CDbl(0)
 
-        For j As Integer = 0 To Arr.Count - 1
-            LoopV = CSng(PiePercents(j) * 100 / total)
-        Next
 
 
         Dim currentPercent As Double = 0
