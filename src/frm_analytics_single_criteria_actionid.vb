@@ -171,13 +171,11 @@ Public Class frm_analytics_single_criteria_actionid
                         cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
                         cmd.Parameters.AddWithValue("@action_project_name", project_tvnode_lbl)
 
-                        cmd.ExecuteNonQuery()
 
                         Using oReader As MySqlDataReader = cmd.ExecuteReader()
 
-                            Dim i As Integer = 0
 
-                            Dim row As String() = New String() {"Product 1", "1000"}
+                            Dim row As String()
 
                             While oReader.Read()
 
@@ -186,7 +184,6 @@ Public Class frm_analytics_single_criteria_actionid
                                 row = New String() {oReader("CountValue"), oReader(Table_5_Field).ToString}
 
                                 DataGridView2.Rows.Add(row)
-                                i = i + 1
 
 
                             End While

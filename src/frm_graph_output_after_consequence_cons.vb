@@ -106,10 +106,8 @@ Public Class frm_graph_output_after_consequence_cons
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_severity_personnel FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_severity_personnel"
                     cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
                     cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
-                    cmd.ExecuteNonQuery()
                     Using dr As MySqlDataReader = cmd.ExecuteReader
-                        Dim i As Integer = 0
-                        Dim row As String() = New String() {"Product 1", "1000"}
+                        Dim row As String()
                         Dim count_value As String
                         Dim Hazop_risk_severity_personnel As String
                         While dr.Read
@@ -119,7 +117,6 @@ Public Class frm_graph_output_after_consequence_cons
                             Hazop_risk_severity_personnel = dr("Hazop_risk_severity_personnel").ToString
                             row = New String() {count_value, Hazop_risk_severity_personnel}
                             Me.DataGridView2.Rows.Add(row)
-                            i = i + 1
                         End While
                         con.Close()
                     End Using

@@ -91,7 +91,6 @@ Public Class frm_graph_output_after_consequence_like
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Rows are cleared first so repeated clicks do not append to the previous result.
         DataGridView2.Rows.Clear()
-        Dim rowCount As Integer
         Try
             'open connection
             Using connection As New MySqlConnection(connection_string)
@@ -103,10 +102,8 @@ Public Class frm_graph_output_after_consequence_like
                     command.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_freq_personnel FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_freq_personnel"
                     command.Parameters.AddWithValue("@user_email_address", user_email_address)
                     command.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
-                    command.ExecuteNonQuery()
                     Using DR As MySqlDataReader = command.ExecuteReader
-                        rowCount = 0
-                        Dim row1 As String() = {"Product 1", "1000"}
+                        Dim row1 As String()
                         While (DR.Read)
                             Dim val1 As String
                             Dim val2 As String
@@ -114,7 +111,6 @@ Public Class frm_graph_output_after_consequence_like
                             val2 = DR("Hazop_risk_freq_personnel").ToString
                             row1 = New String() {val1, val2}
                             Me.DataGridView2.Rows.Add(row1)
-                            rowCount = rowCount + 1
                         End While
                         connection.Close()
                     End Using

@@ -97,13 +97,11 @@ Public Class frm_graph_output_after_consequence_rr
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_ranking_personnel FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_ranking_personnel"
                     cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
                     cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
-                    cmd.ExecuteNonQuery()
 
                     Using dr As MySqlDataReader = cmd.ExecuteReader
 
 
-                        Dim i = 0
-                        Dim row As String() = New String() {"Product 1", "1000"}
+                        Dim row As String()
 
                         While dr.Read
                             Dim CountValue As String = dr("CountValue")
@@ -111,7 +109,6 @@ Public Class frm_graph_output_after_consequence_rr
 
                             row = New String() {CountValue, Hazop_risk_ranking_personnel}
                             DataGridView2.Rows.Add(row)
-                            i = i + 1
 
 
                         End While

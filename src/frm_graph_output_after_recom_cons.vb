@@ -115,14 +115,11 @@ Public Class frm_graph_output_after_recom_cons
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_severity_env FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_severity_env"
                     cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
                     cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
-                    cmd.ExecuteNonQuery()
                     Using dr As MySqlDataReader = cmd.ExecuteReader
 
                         Dim a As String
                         Dim b As String
-                        Dim Data() As String = {"Product 1", "1000"}
-                        Dim c As Integer
-                        c = 0
+                        Dim Data() As String
                         While dr.Read()
                             ' A NULL rank is its own group and is listed as empty text.
                             a = dr("CountValue")
@@ -131,7 +128,6 @@ Public Class frm_graph_output_after_recom_cons
                             Data = New String() {a, b}
 
                             DataGridView2.Rows.Add(Data)
-                            c = c + 1
                         End While
                         cnn.Close()
                     End Using

@@ -113,12 +113,10 @@ Public Class frm_graph_output_after_recom_like
                     cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_freq_env FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_freq_env"
                     cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
                     cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
-                    cmd.ExecuteNonQuery()
 
                     Using dr As MySqlDataReader = cmd.ExecuteReader()
-                        Dim k As Integer = 0
 
-                        Dim row As String() = New String() {"Product 1", "1000"}
+                        Dim row As String()
                         Dim CountValue As String
                         Dim Hazop_risk_freq_env As String
                         While dr.Read()
@@ -128,7 +126,6 @@ Public Class frm_graph_output_after_recom_like
                             row = New String() {CountValue, Hazop_risk_freq_env}
                             Me.DataGridView2.Rows.Add(row)
 
-                            k = k + 1
                         End While
 
                         con.Close()

@@ -113,17 +113,12 @@ Public Class frm_graph_output_after_recom_rr
                     objCmd_mysql.Parameters.AddWithValue("@user_email_address", user_email_address)
                     objCmd_mysql.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
 
-                    objCmd_mysql.ExecuteNonQuery()
 
                     Using dr_mysql As MySqlDataReader = objCmd_mysql.ExecuteReader()
 
                         Dim CountValue As String
                         Dim Hazop_risk_ranking_env As String
-                        Dim j As Integer
-                        j = 0
                         Dim s(1) As String
-                        s(0) = "Product 1"
-                        s(1) = "1000"
 
                         While dr_mysql.Read()
                             CountValue = dr_mysql("CountValue")
@@ -133,7 +128,6 @@ Public Class frm_graph_output_after_recom_rr
                             DataGridView2.Rows.Add(s)
 
 
-                            j = j + 1
 
                         End While
                         objConn_mysql.Close()

@@ -107,16 +107,14 @@ Public Class frm_graph_output_before_recom_cons
                     cmd.Parameters.AddWithValue("@user_email_address", global_variables.user_email_address)
                     cmd.Parameters.AddWithValue("@project_name", global_variables.project_tvnode_lbl)
 
-                    cmd.ExecuteNonQuery()
 
                     Using reader = cmd.ExecuteReader
 
-                        Dim i As Integer = 0
 
                         Dim CountValue As String
                         Dim Hazop_risk_severity_assets As String
 
-                        Dim row As String() = New String() {"Product 1", "1000"}
+                        Dim row As String()
 
                         While reader.Read
 
@@ -126,7 +124,6 @@ Public Class frm_graph_output_before_recom_cons
                             row = New String() {CountValue, Hazop_risk_severity_assets}
 
                             DataGridView2.Rows.Add(row)
-                            i += 1
                         End While
 
                         con.Close()

@@ -118,10 +118,8 @@ Public Class frm_graph_output_before_recom_like
                     SQLCommand.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_freq_assets FROM table4 Where user_email_address = @email AND Hazop_Project_Name = @project GROUP BY Hazop_risk_freq_assets"
                     SQLCommand.Parameters.AddWithValue("@email", user_email_address)
                     SQLCommand.Parameters.AddWithValue("@project", project_tvnode_lbl)
-                    SQLCommand.ExecuteNonQuery()
                     Using SQLDataReader = SQLCommand.ExecuteReader
-                        Dim i As Integer = 0
-                        Dim row As String() = New String() {"Product 1", "1000"}
+                        Dim row As String()
                         Dim itemcount As String
                         Dim itemcol As String
                         While SQLDataReader.Read
@@ -129,7 +127,6 @@ Public Class frm_graph_output_before_recom_like
                             itemcol = SQLDataReader.Item("Hazop_risk_freq_assets").ToString
                             row = New String() {itemcount, itemcol}
                             Me.DataGridView2.Rows.Add(row)
-                            i = i + 1
                         End While
                         SQLConnection.Close()
                     End Using

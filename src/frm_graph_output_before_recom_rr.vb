@@ -100,18 +100,14 @@ Public Class frm_graph_output_before_recom_rr
 					cmd.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,Hazop_risk_ranking_assets FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY Hazop_risk_ranking_assets"
 					cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
 					cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
-					cmd.ExecuteNonQuery()
 
 					Using DR As MySqlDataReader = cmd.ExecuteReader
-						Dim ii As Integer = 0
 						Dim s(1) As String
-						s = {"Product 1", "1000"}
 						While DR.Read
 							Dim str1 As String = DR("CountValue")
 							Dim str2 As String = DR("Hazop_risk_ranking_assets").ToString
 							s = {str1, str2}
 							DataGridView2.Rows.Add(s)
-							ii += 1
 						End While
 						con.Close()
 					End Using

@@ -127,12 +127,10 @@ Public Class frm_graph_output_guideword
                         "Hazop_Project_Name = @hazop_project_name GROUP BY guide_word_hazop "
                     cmd.Parameters.AddWithValue("@user_email_address", global_variables.user_email_address)
                     cmd.Parameters.AddWithValue("@hazop_project_name", global_variables.project_tvnode_lbl)
-                    cmd.ExecuteNonQuery()
 
                     Using reader As MySqlDataReader = cmd.ExecuteReader()
 
-                        Dim i As Integer = 0
-                        Dim row As String() = New String() {"Product 1", "1000"}
+                        Dim row As String()
                         While reader.Read()
                             Dim CountValue As String = reader("CountValue")
                             Dim guide_word_hazop As String = reader("guide_word_hazop").ToString
@@ -140,7 +138,6 @@ Public Class frm_graph_output_guideword
                             row = New String() {CountValue, guide_word_hazop}
                             Me.DataGridView2.Rows.Add(row)
 
-                            i += 1
                         End While
 
                         con.Close()

@@ -98,11 +98,9 @@ Public Class frm_graph_output_guideword_parameter
                     cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
                     cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
 
-                    cmd.ExecuteNonQuery()
 
                     Using dr = cmd.ExecuteReader()
-                        Dim Inc As Integer = 0
-                        Dim ary() As String = New String() {"Product 1", "1000"}
+                        Dim ary() As String
                         While dr.Read
                             Dim Data_1 As String = CStr(dr("CountValue"))
                             Dim Data_2 As String = dr("guideword_parameter").ToString
@@ -110,7 +108,6 @@ Public Class frm_graph_output_guideword_parameter
                             ' reads them back by cell index.
                             ary = New String() {Data_1, Data_2}
                             DataGridView2.Rows.Add(ary)
-                            Inc += 1
                         End While
                         con.Close()
 

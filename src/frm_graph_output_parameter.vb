@@ -104,22 +104,17 @@ Public Class frm_graph_output_parameter
                     MySQLComm.CommandText = "SELECT  COUNT(count_analytics) AS CountValue,parameter_hazop FROM table4 Where user_email_address = @user_email_address AND Hazop_Project_Name = @project_name GROUP BY parameter_hazop"
                     MySQLComm.Parameters.AddWithValue("@user_email_address", user_email_address)
                     MySQLComm.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
-                    MySQLComm.ExecuteNonQuery()
 
                     Using MySQLReader As MySqlDataReader = MySQLComm.ExecuteReader()
 
-                        Dim count As Integer
                         Dim row As String()
                         Dim a As String
                         Dim B As String
-                        count = 0
-                        row = New String() {"Product 1", "1000"}
                         While MySQLReader.Read()
                             a = (CStr(MySQLReader("CountValue")))
                             B = MySQLReader("parameter_hazop").ToString
                             row = New String() {a, B}
                             DataGridView2.Rows.Add(row)
-                            count = count + 1
                         End While
 
                         MySQLConn.Close()

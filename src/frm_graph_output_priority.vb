@@ -102,17 +102,14 @@ ByVal PieSize As Size)
                     cmd.Parameters.AddWithValue("@user_email_address", user_email_address)
                     cmd.Parameters.AddWithValue("@project_name", project_tvnode_lbl)
 
-                    cmd.ExecuteNonQuery()
                     Using dt As MySqlDataReader = cmd.ExecuteReader
-                        Dim i As Integer = 0
-                        Dim row As String() = New String() {"Product 1", "1000"}
+                        Dim row As String()
                         While dt.Read
                             Dim CountValue As String = CStr(dt("CountValue"))
                             Dim Title As String = dt("action_priority").ToString
                             ' Count in cell 0, priority in cell 1, as read back below.
                             row = New String() {CountValue, Title}
                             Me.DataGridView2.Rows.Add(row)
-                            i += 1
                         End While
 
                         con.Close()

@@ -98,21 +98,18 @@ Public Class frm_graph_output_status
                     ' The counts cover only the signed-in user and the project that is open.
                     command.Parameters.AddWithValue("@user_email_address", global_variables.user_email_address)
                     command.Parameters.AddWithValue("@project_name", global_variables.project_tvnode_lbl)
-                    command.ExecuteNonQuery()
 
 
                     Using reader As MySqlDataReader = command.ExecuteReader()
-                        Dim intCount As Integer = 0
                         Dim str_count_analytics As String
                         Dim str_Status_Action As String
-                        Dim newdata() As String = {"Product 1", "1000"}
+                        Dim newdata() As String
 
                         While reader.Read()
                             str_count_analytics = reader("CountValue")
                             str_Status_Action = reader("Status_Action").ToString
                             newdata = {str_count_analytics, str_Status_Action}
                             DataGridView2.Rows.Add(newdata)
-                            intCount = intCount + 1
                         End While
 
                         conn.Close()
