@@ -113,7 +113,7 @@ Public Class frm_analytics_single_criteria_actionid
 
             End Using
 
-            SumFormer += CDbl((PiePercents(i) * 100 / TotalSum))
+            SumFormer += PiePercents(i) * 100 / TotalSum
         Next
 
     End Sub
@@ -301,7 +301,7 @@ Public Class frm_analytics_single_criteria_actionid
 
             End Using
 
-            SumFormer += CDbl((PiePercents(i) * 100 / TotalSum))
+            SumFormer += PiePercents(i) * 100 / TotalSum
         Next
 
 

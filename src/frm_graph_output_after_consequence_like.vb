@@ -54,7 +54,7 @@ Public Class frm_graph_output_after_consequence_like
         Next
         If mcount = 0 Then Exit Sub
 
-        Dim nullPer As Double = 0
+        Dim runningPercent As Double = 0
         ' Legend entries start at y=130 and move down 30 pixels per row.
         Dim legendy As Integer = 130
         ' Slice and legend colours are picked by row position, so a slice and its legend entry
@@ -76,13 +76,13 @@ Public Class frm_graph_output_after_consequence_like
                 ' Start angle is the running percent total times 3.6, and sweep is this
                 ' row's share of 360 degrees. With counts 3 and 1 (total 4), the first slice
                 ' sweeps 270 from 0 and the second starts at 270 and sweeps 90.
-                PieGraphic.FillPie(variableBrush, New Rectangle(PieLocation, PieSize), nullPer * 360 / 100, CSng(CInt(PiePercents(i) * 100) / mcount * 360) / 100)
+                PieGraphic.FillPie(variableBrush, New Rectangle(PieLocation, PieSize), runningPercent * 360 / 100, CSng(PiePercents(i) * 100 / mcount * 360) / 100)
                 PieGraphic.FillRectangle(variableBrush, 450, legendy, 20, 20)
                 PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New PointF(500, legendy))
                 legendy = legendy + 30
             End Using
             ' The running total is kept unrounded, so each slice starts where the last one ends.
-            nullPer = nullPer + ((CInt(PiePercents(i) * 100) / mcount))
+            runningPercent = runningPercent + PiePercents(i) * 100 / mcount
         Next
 
     End Sub

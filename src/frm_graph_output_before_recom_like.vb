@@ -102,7 +102,7 @@ Public Class frm_graph_output_before_recom_like
             ' PieAngle keeps the running start angle in percent, not degrees; FillPie turns it
             ' into degrees with * 360 / 100. For example, counts 3 and 1 give 75% and 25%, so the
             ' second slice starts at 270°.
-            PieAngle += CInt(PiePercents(i) * 100) / NodeCount
+            PieAngle += PiePercents(i) * 100 / NodeCount
         Next
     End Sub
 

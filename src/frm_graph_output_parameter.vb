@@ -46,8 +46,8 @@ Public Class frm_graph_output_parameter
 
     Public Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
         Dim TotalPercent As Integer = 0
-        Dim y As Double
-        Dim x As Integer
+        Dim runningPercent As Double
+        Dim legendY As Integer
         Dim colors() As Color
 
         For i = 0 To Arr.Count - 1
@@ -56,8 +56,8 @@ Public Class frm_graph_output_parameter
         If TotalPercent = 0 Then Exit Sub
 
 
-        y = 0
-        x = 130
+        runningPercent = 0
+        legendY = 130
 
         ReDim colors(10)
         'initialize the colors
@@ -80,13 +80,13 @@ Public Class frm_graph_output_parameter
                 ' Angles are in percent of the total, times 3.6 for degrees. With counts 3 and 1
                 ' the total is 4, so the first slice sweeps 270 degrees from 0 and the second
                 ' sweeps 90 from 270.
-                PieGraphic.FillPie(brush, New Rectangle(PieLocation, PieSize), CSng(y * 360 / 100), CSng(((PiePercents(i) * 100) / TotalPercent) * 360) / 100)
-                PieGraphic.FillRectangle(brush, 450, x, 20, 20)
-                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, x))
-                x += 30
+                PieGraphic.FillPie(brush, New Rectangle(PieLocation, PieSize), CSng(runningPercent * 360 / 100), CSng(((PiePercents(i) * 100) / TotalPercent) * 360) / 100)
+                PieGraphic.FillRectangle(brush, 450, legendY, 20, 20)
+                PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, legendY))
+                legendY += 30
             End Using
-            ' y holds the running percentage where the next slice starts.
-            y += ((PiePercents(i) * 100) / TotalPercent)
+            ' runningPercent holds the running percentage where the next slice starts.
+            runningPercent += ((PiePercents(i) * 100) / TotalPercent)
         Next
 
     End Sub
