@@ -31,7 +31,6 @@ Public Class frm_login
     Private Declare Function InternetGetConnectedState Lib "wininet" (ByRef conn As Long, ByVal val As Long) As Boolean
 
     Private Sub btn_login_Click(sender As Object, e As EventArgs) Handles btn_log_in.Click
-        Dim query1 As String
         If tbx_email_address.Text = "" Then
             MsgBox("Enter Email Address first", MsgBoxStyle.Information, "Hazop Software - Alert Message")
             tbx_email_address.Focus()
@@ -423,7 +422,6 @@ Public Class frm_login
 
                     Try
 
-                        Dim myEmailMessage1 As New MailMessage
                         Dim recipient1 As String = tbx_email_address.Text
                         Dim myEmailMessage As New MailMessage
                         myEmailMessage.Subject = "One-time Verification code - PHAMaster - Hazop software  "
@@ -566,7 +564,6 @@ Public Class frm_login
             MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
             Dim query1 As String
-            Dim email_address As String = tbx_email_address.Text
             Dim login_status As Integer = 0
             query1 = "UPDATE tbl_hazop_user_login SET login_status = @login_status WHERE email_address = @email_address AND session_code = @session_code"
             Command_2 = New MySqlCommand(query1, MysqlConn)
@@ -590,7 +587,6 @@ Public Class frm_login
             MysqlConn.ConnectionString = connection_string
             MysqlConn.Open()
             Dim query1 As String
-            Dim email_address As String = tbx_email_address.Text
             Dim login_status As Integer = 0
             query1 = "UPDATE  tbl_hazop_user_login_logout_data SET login_status = @login_status WHERE email_address = @email_address AND session_code = @session_code"
             Command_2 = New MySqlCommand(query1, MysqlConn)

@@ -27,7 +27,6 @@ Public Class frm_node_add
     Private Sub tbx_node_name_Leave(sender As Object, e As EventArgs) Handles tbx_node_name.Leave
         ' if using special characters then add it in the allowedstring variable 
         Dim allowedstring As String = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789_.-"
-        Dim original_string As String = tbx_node_name.Text
         Dim extracted_string As String
         For i = 0 To tbx_node_name.Text.Length - 1
             extracted_string = tbx_node_name.Text.Substring(i, 1)

@@ -18,7 +18,6 @@ Public Class frm_project_add
         ' Allowed characters are ASCII letters, digits, underscore and hyphen; anything else,
         ' including spaces, is rejected.
         Dim global_text As String = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789_-"
-        Dim test_string As String = tbx_project_name.Text
         Dim test_char As String
 
         ' An empty name skips the loop, so the empty case is left to the Save button.
@@ -131,7 +130,6 @@ Public Class frm_project_add
         MysqlConn = New MySqlConnection
         MysqlConn.ConnectionString = connection_string
 
-        Dim MysqlCommand As MySqlCommand
         Dim mysqlread As MySqlDataReader
 
         Try
