@@ -1,13 +1,10 @@
 Imports MySql.Data.MySqlClient
-Imports Microsoft.Data.SqlClient
 
 ''' <summary>
 ''' Edit form for a single study entry, identified by project, node, entry name and user email
 ''' address.
 ''' </summary>
 Public Class frm_hazopid_details_edit
-    Dim myReader As SqlDataReader
-    Dim results As String
 
 
     ''' <summary>

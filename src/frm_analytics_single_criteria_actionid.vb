@@ -7,7 +7,6 @@ Public Class frm_analytics_single_criteria_actionid
     Private rd As New Random(255)
     Private Arr As New ArrayList
     Private Arr_1 As New ArrayList
-    Private pos As Integer
 
 
     Private Sub frm_analytics_single_criteria_actionid_Load(sender As Object, e As EventArgs) Handles MyBase.Load

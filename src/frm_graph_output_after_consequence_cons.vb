@@ -6,7 +6,6 @@ Public Class frm_graph_output_after_consequence_cons
     Dim Arr As New ArrayList
     Dim Arr_1 As New ArrayList
 
-    Dim pos As Integer
 
     ''' <summary>
     ''' Places the window at the top-left without a border, then maximizes it.

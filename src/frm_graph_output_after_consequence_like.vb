@@ -3,7 +3,6 @@ Imports MySql.Data.MySqlClient
 Public Class frm_graph_output_after_consequence_like
     Dim rd As New Random(255)
     Dim Arr As New ArrayList
-    Dim pos As Integer
     Private Sub frm_graph_output_after_consequence_like_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Replaces the designer's centred position and size with a borderless, maximised window.

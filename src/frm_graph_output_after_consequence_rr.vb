@@ -4,7 +4,6 @@ Public Class frm_graph_output_after_consequence_rr
     Dim rd As New Random(255)
     Dim Arr As New ArrayList()
     Dim Arr_1 As New ArrayList()
-    Dim pos As Integer
 
     Private Sub frm_graph_output_after_consequence_rr_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.StartPosition = FormStartPosition.Manual

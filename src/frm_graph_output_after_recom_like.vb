@@ -4,7 +4,6 @@ Public Class frm_graph_output_after_recom_like
     Dim rd As New Random(255)
     Dim Arr As ArrayList = New ArrayList()
     Dim Arr_1 As ArrayList = New ArrayList()
-    Dim pos As Integer
 
     Private Sub frm_graph_output_after_recom_like_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual

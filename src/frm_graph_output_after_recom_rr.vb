@@ -32,7 +32,6 @@ Public Class frm_graph_output_after_recom_rr
 
     Dim Arr As New ArrayList
     Dim Arr_1 As New ArrayList
-    Dim pos As Integer
     Public Sub FinalDrawPieChart()
         Dim Values((Arr.Count + 1) - 1) As Integer
         For i As Integer = 0 To Arr.Count - 1 Step 1

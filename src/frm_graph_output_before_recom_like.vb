@@ -8,7 +8,6 @@ Public Class frm_graph_output_before_recom_like
     Dim rd As New Random(255)
     Dim Arr As New ArrayList
     Dim Arr_1 As New ArrayList
-    Dim pos As Integer
     Private Sub frm_graph_output_before_recom_like_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0)

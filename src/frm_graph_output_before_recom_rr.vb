@@ -4,7 +4,6 @@ Public Class frm_graph_output_before_recom_rr
 	Dim rd As New Random(255)
 	Dim Arr As New ArrayList
 	Dim Arr_1 As New ArrayList
-	Dim pos As Integer
 
 	Private Sub frm_graph_output_before_recom_rr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

@@ -14,7 +14,6 @@ Public Class frm_graph_output_guideword
     Dim rd As New Random(255)
     Dim Arr As New ArrayList
     Dim Arr_1 As New ArrayList
-    Dim pos As Integer
 
     Private Sub frm_graph_output_guideword_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual

@@ -4,7 +4,6 @@ Public Class frm_graph_output_guideword_parameter
     Private rd As New Random(255)
     Private Arr As New ArrayList
     Private Arr_1 As New ArrayList
-    Private pos As Integer
 
     Private Sub frm_graph_output_guideword_parameter_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual

@@ -5,7 +5,6 @@ Public Class frm_graph_output_parameter
     Dim rd As New Random(255)
     Dim Arr As New ArrayList
     Dim Arr_1 As New ArrayList
-    Dim pos As Integer
 
     Private Sub frm_graph_output_parameter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.Manual

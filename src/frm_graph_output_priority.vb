@@ -30,7 +30,6 @@ Public Class frm_graph_output_priority
 
     Private Arr As New ArrayList
     Private Arr_1 As New ArrayList
-    Private pos As Integer
 
     Public Sub FinalDrawPieChart()
         ' VB sizes arrays by upper bound, so this holds Arr.Count + 1 entries; the last stays 0

@@ -3,7 +3,6 @@ Public Class frm_graph_output_status
     Dim rd As Random = New Random(255)
     Dim Arr As ArrayList = New ArrayList()
     Dim Arr_1 As ArrayList = New ArrayList()
-    Dim pos As Integer
 
     Private Sub frm_graph_output_status_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.StartPosition = FormStartPosition.Manual

@@ -148,7 +148,6 @@ Public Class frm_hazopid_copy_revise
 
     Dim MysqlConn As MySqlConnection
     Dim Command_1 As New MySqlCommand
-    Dim Command_2 As New MySqlCommand
     Public Duplicate_hazopid_check_result As Integer
 
     Private Sub btn_save_Click(sender As Object, e As EventArgs) Handles btn_save.Click

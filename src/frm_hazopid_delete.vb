@@ -6,8 +6,6 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Public Class frm_hazopid_delete
 
-    Dim myReader As Microsoft.Data.SqlClient.SqlDataReader
-    Dim results As String
     Private Sub btn_cancel_Click(sender As Object, e As EventArgs) Handles btn_cancel.Click
 
         ' The form closes before the project view is shown again. The project view is re-attached

@@ -1,4 +1,3 @@
-Imports Microsoft.Data.SqlClient
 Imports System.Globalization
 Imports MySql.Data.MySqlClient
 
@@ -7,8 +6,6 @@ Imports MySql.Data.MySqlClient
 ''' matches the selected project, node and ID for the signed-in user.
 ''' </summary>
 Public Class frm_hazopid_details
-    Dim myReader As SqlDataReader
-    Dim results As String
     Private Sub btn_cancel_Click(sender As Object, e As EventArgs) Handles btn_cancel.Click
         ' Close does not end this handler, so the project browser is still shown and maximized
         ' inside the main MDI window after this form closes.

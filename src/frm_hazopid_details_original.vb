@@ -1,8 +1,5 @@
-Imports Microsoft.Data.SqlClient
 Imports MySql.Data.MySqlClient
 Public Class frm_hazopid_details_original
-    Dim myReader As SqlDataReader
-    Private results As String
     Private Sub btn_cancel_Click(sender As Object, e As EventArgs) Handles btn_cancel.Click ' Button Cancel -> Return back to Frame DetailScreen=Open Project
         ' This form closes first, and then the open-project screen is shown again as a maximized
         ' child of the main MDI window.

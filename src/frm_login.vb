@@ -5,7 +5,6 @@ Imports System.Net.Mail
 Imports System.Net
 Imports System.Net.Dns
 Imports System.Net.Sockets
-Imports Microsoft.Data.SqlClient
 Imports MySql.Data.MySqlClient
 Imports System.Globalization
 Imports System.Data
@@ -16,7 +15,6 @@ Public Class frm_login
     Dim MysqlConn As MySqlConnection
     Dim Command_1 As MySqlCommand = New MySqlCommand
     Dim Command_2 As MySqlCommand = New MySqlCommand
-    Dim myReader As SqlDataReader
     Dim expiry_date_license As String
     Public random_value1 As Integer
     Public total_time_sw_used_till_now As Integer

@@ -12,7 +12,6 @@ Public Class frm_node_add
     Public Duplicate_node_check_result As Integer
     Dim MysqlConn As MySqlConnection
     Dim Command_1 As MySqlCommand = New MySqlCommand
-    Dim Command_2 As MySqlCommand = New MySqlCommand
 
     Private Sub btn_cancel_Click(sender As Object, e As EventArgs) Handles btn_cancel.Click
         Me.Close()

@@ -4,8 +4,6 @@ Imports MySql.Data.MySqlClient
 ''' and table1, matched on project name, node name and the signed-in user's email.
 ''' </summary>
 Public Class frm_node_delete
-    Dim myReader As Microsoft.Data.SqlClient.SqlDataReader
-    Dim results As String
 
     Private Sub btn_cancel_Click(sender As Object, e As EventArgs) Handles btn_cancel.Click
         ' This form is closed first, then the open-project screen is shown maximized as a child of

@@ -1,8 +1,6 @@
 Imports MySql.Data.MySqlClient
 
 Public Class frm_node_details
-    Dim myReader As Microsoft.Data.SqlClient.SqlDataReader
-    Dim results As String
 
     Private Sub btn_cancel_Click(sender As Object, e As EventArgs) Handles btn_cancel.Click
         Me.Close()

@@ -1,4 +1,3 @@
-Imports Microsoft.Data.SqlClient
 Imports System.Net.Mail
 Imports MySql.Data.MySqlClient
 Imports System.Globalization
@@ -8,8 +7,6 @@ Imports System.Globalization
 ''' email, both on load and on update.
 ''' </summary>
 Public Class frm_node_details_edit
-    Dim myReader As SqlDataReader
-    Dim results As String
 
     Private Sub btn_cancel_Click(sender As Object, e As EventArgs) Handles btn_cancel.Click
         ' The lines after Close still run. They put the open-project screen back inside

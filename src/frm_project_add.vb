@@ -11,7 +11,6 @@ Public Class frm_project_add
     Public Duplicate_project_check_result As Integer
     Private MysqlConn As MySqlConnection
     Private Command_1 As New MySqlCommand
-    Private Command_2 As New MySqlCommand
 #End Region
 
     Private Sub tbx_project_name_Leave(sender As Object, e As EventArgs) Handles tbx_project_name.Leave

@@ -1,14 +1,11 @@
 Imports MySql.Data
 Imports MySql.Data.MySqlClient
-Imports Microsoft.Data.SqlClient
 Imports System.Drawing.Drawing2D
 
 ''' <summary>
 ''' Read-only view of one project, chosen by the global project name and user email.
 ''' </summary>
 Public Class frm_project_details
-    Dim myReader As SqlDataReader
-    Dim results As String
     Private Sub frm_project_details_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' These runtime settings override the designer's CenterScreen, Fixed3D border and maximize
         ' settings.
