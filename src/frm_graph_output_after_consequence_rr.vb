@@ -53,7 +53,7 @@ Public Class frm_graph_output_after_consequence_rr
             pieSum += PiePercents(i)
         Next
         If pieSum = 0 Then Exit Sub
-        Dim StartAngle As Double = 0
+        Dim StartPercent As Double = 0
 
         ' Legend entries are 30 px apart from y = 130, so the third one is at y = 190.
         Dim k As Integer
@@ -73,16 +73,16 @@ Public Class frm_graph_output_after_consequence_rr
         For i = 0 To Arr.Count - 1
             Using ColorBrush As New SolidBrush(If(i < 10, BaseColors(i), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 ' Angles come from percent units: counts 3 and 1 give pieSum 4, so slice one
-                ' starts at 0° and sweeps 270°, then StartAngle is 75 and slice two starts at
+                ' starts at 0° and sweeps 270°, then StartPercent is 75 and slice two starts at
                 ' 270°.
-                PieGraphic.FillPie(ColorBrush, New Rectangle(PieLocation, PieSize), CSng(StartAngle * 360 / 100), CSng(PiePercents(i) * 100 / pieSum * 360) / 100)
+                PieGraphic.FillPie(ColorBrush, New Rectangle(PieLocation, PieSize), CSng(StartPercent * 360 / 100), CSng(PiePercents(i) * 100 / pieSum * 360) / 100)
                 PieGraphic.FillRectangle(ColorBrush, 450, k, 20, 20)
                 PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, k))
                 k = k + 30
             End Using
-            ' StartAngle holds the running total in percent, not degrees; the FillPie call
+            ' StartPercent holds the running total in percent, not degrees; the FillPie call
             ' multiplies it by 3.6.
-            StartAngle += PiePercents(i) * 100 / pieSum
+            StartPercent += PiePercents(i) * 100 / pieSum
         Next
     End Sub
 

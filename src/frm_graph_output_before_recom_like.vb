@@ -55,13 +55,13 @@ Public Class frm_graph_output_before_recom_like
 
     Sub DrawPieChart(ByVal PiePercents() As Integer, ByVal PieGraphic As Graphics, ByVal PieLocation As Point, ByVal PieSize As Size)
 
-        Dim NodeCount As Integer = 0
+        Dim TotalCount As Integer = 0
         For i = 0 To Arr.Count - 1
-            NodeCount = NodeCount + PiePercents(i)
+            TotalCount = TotalCount + PiePercents(i)
         Next
-        If NodeCount = 0 Then Exit Sub
+        If TotalCount = 0 Then Exit Sub
 
-        Dim PieAngle As Double = 0
+        Dim StartPercent As Double = 0
         Dim yTmp As Integer = 130
         ' Colours are assigned by row index, so the pie slice and its legend square share a
         ' colour.
@@ -82,8 +82,8 @@ Public Class frm_graph_output_before_recom_like
                 PieGraphic.FillPie(
                     brush,
                     New Rectangle(PieLocation, PieSize),
-                    CSng(PieAngle * 360 / 100),
-                    CSng(((PiePercents(i) * 100) / NodeCount) * 360.0F) / 100.0F)
+                    CSng(StartPercent * 360 / 100),
+                    CSng(((PiePercents(i) * 100) / TotalCount) * 360.0F) / 100.0F)
 
                 ' Legend entries sit to the right of the pie, 30 px apart, starting at y = 130.
                 PieGraphic.FillRectangle(
@@ -98,10 +98,10 @@ Public Class frm_graph_output_before_recom_like
                 yTmp += 30
             End Using
 
-            ' PieAngle keeps the running start angle in percent, not degrees; FillPie turns it
+            ' StartPercent keeps the running start in percent, not degrees; FillPie turns it
             ' into degrees with * 360 / 100. For example, counts 3 and 1 give 75% and 25%, so the
             ' second slice starts at 270°.
-            PieAngle += PiePercents(i) * 100 / NodeCount
+            StartPercent += PiePercents(i) * 100 / TotalCount
         Next
     End Sub
 

@@ -53,7 +53,7 @@ Public Class frm_graph_output_before_recom_rr
 		If c = 0 Then Exit Sub
 
 
-		Dim startAngle As Double = 0
+		Dim startPercent As Double = 0
 
 		Dim box_y As Integer = 130
 		Dim b(10) As Color
@@ -75,14 +75,14 @@ Public Class frm_graph_output_before_recom_rr
 				' Angles are in degrees, taken from each share of the total. Counts 3 and 1 give c
 				' = 4: the first slice is 75%, so 270°. The second starts at 75 × 3.6 = 270° and
 				' sweeps 90°.
-				PieGraphic.FillPie(Piebrush, New Rectangle(PieLocation, PieSize), startAngle * 360 / 100, CSng(((PiePercents(i) * 100) / c) * 360) / 100)
+				PieGraphic.FillPie(Piebrush, New Rectangle(PieLocation, PieSize), startPercent * 360 / 100, CSng(((PiePercents(i) * 100) / c) * 360) / 100)
 				PieGraphic.FillRectangle(Piebrush, 450, box_y, 20, 20)
 				PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, box_y))
 				box_y += 30
 			End Using
-			' startAngle keeps the running percent. Counts 1 and 2 start the second slice at
+			' startPercent keeps the running percent. Counts 1 and 2 start the second slice at
 			' 33.3%, which is 120°.
-			startAngle += (PiePercents(i) * 100) / c
+			startPercent += (PiePercents(i) * 100) / c
 		Next
 
 	End Sub

@@ -69,7 +69,7 @@ Public Class frm_graph_output_guideword
 
 
 
-        Dim beginAngle As Double = 0
+        Dim startPercent As Double = 0
         Dim LegY As Integer = 130
         Dim PieColor(10) As Color
 
@@ -87,7 +87,7 @@ Public Class frm_graph_output_guideword
 
         For colorIndex As Integer = 0 To Arr.Count - 1
             Using solidbrush = New SolidBrush(If(colorIndex < 10, PieColor(colorIndex), Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
-                PieGraphic.FillPie(solidbrush, New Rectangle(PieLocation, PieSize), beginAngle * 360 / 100, CSng(PiePercents(colorIndex) * 100 / total * 360) / 100)
+                PieGraphic.FillPie(solidbrush, New Rectangle(PieLocation, PieSize), startPercent * 360 / 100, CSng(PiePercents(colorIndex) * 100 / total * 360) / 100)
 
                 ' Each legend square shares its slice's brush and sits 30 pixels below the
                 ' previous one.
@@ -96,10 +96,10 @@ Public Class frm_graph_output_guideword
 
                 LegY += 30
             End Using
-            ' beginAngle is kept in percent and turned into degrees by the start-angle term
+            ' startPercent is kept in percent and turned into degrees by the start-angle term
             ' above. For counts 3 and 1 (total 4), the first slice sweeps 75 * 360 / 100 = 270
             ' degrees and the next starts at 270.
-            beginAngle += PiePercents(colorIndex) * 100 / total
+            startPercent += PiePercents(colorIndex) * 100 / total
 
         Next
 
