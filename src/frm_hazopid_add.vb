@@ -192,14 +192,14 @@ Public Class frm_hazopid_add
                     ' the format are literal, so day, month and year always sit at offsets 0, 3
                     ' and 6. For example, "07-03-" followed by a year of 2024 becomes
                     ' "2024/03/07".
-                    Dim today_date, v1, v2, v3 As String
+                    Dim review_date, day, month, year As String
                     Dim strFORMAT As String = ("dd-MM-yyyy")
-                    today_date = dtp_hazop_review_date.Value.ToString(strFORMAT)
-                    v1 = today_date.Substring(0, 2) 'day
-                    v2 = today_date.Substring(3, 2) 'month
-                    v3 = today_date.Substring(6, 4) 'year
-                    today_date = v3 & "/" & v2 & "/" & v1
-                    Command4.Parameters.AddWithValue("@c6", today_date)
+                    review_date = dtp_hazop_review_date.Value.ToString(strFORMAT)
+                    day = review_date.Substring(0, 2)
+                    month = review_date.Substring(3, 2)
+                    year = review_date.Substring(6, 4)
+                    review_date = year & "/" & month & "/" & day
+                    Command4.Parameters.AddWithValue("@c6", review_date)
 
                     Command4.Parameters.AddWithValue("@c7", cbx_hazop_guide_word.Text)
                     Command4.Parameters.AddWithValue("@c8", cbx_hazop_parameter.Text)

@@ -16,7 +16,7 @@ Public Class frm_project_add
     Private Sub tbx_project_name_Leave(sender As Object, e As EventArgs) Handles tbx_project_name.Leave
         ' Allowed characters are ASCII letters, digits, underscore and hyphen; anything else,
         ' including spaces, is rejected.
-        Dim global_text As String = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789_-"
+        Dim allowedstring As String = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789_-"
         Dim test_char As String
 
         ' An empty name skips the loop, so the empty case is left to the Save button.
@@ -25,7 +25,7 @@ Public Class frm_project_add
             test_char = tbx_project_name.Text.Substring(control_loop, 1)
             ' The first character outside the allowed set clears the whole name and stops
             ' checking.
-            If Not global_text.Contains(test_char) Then
+            If Not allowedstring.Contains(test_char) Then
 
                 MsgBox("Only Characheters, numbers and underscore allowed", MsgBoxStyle.Information, "Hazop Software - Alert Message")
                 tbx_project_name.Text = ""
