@@ -59,7 +59,7 @@ Public Class frm_graph_output_after_recom_rr
         If sum = 0 Then Exit Sub
 
 
-        Dim pos As Double = 0
+        Dim startPercent As Double = 0
         Dim yCoord As Integer = 130
 
         ' Colours are picked by row position, so a ranking's colour depends on its order in the
@@ -81,14 +81,14 @@ Public Class frm_graph_output_after_recom_rr
             Using BRUSH As New SolidBrush(If(i < 10, color(i), System.Drawing.Color.FromArgb(rd.Next(256), rd.Next(256), rd.Next(256)))), legend_font As New Font("Arial", 16)
                 ' Angles are percentage times 3.6. For example, counts 3 and 1 give 75% and 25%:
                 ' the first slice sweeps 270 degrees from 0, and the second starts at 270.
-                PieGraphic.FillPie(BRUSH, New Rectangle(PieLocation, PieSize), pos * 360 / 100, CSng(((PiePercents(i) * 100) / sum) * 360) / 100)
+                PieGraphic.FillPie(BRUSH, New Rectangle(PieLocation, PieSize), startPercent * 360 / 100, CSng(((PiePercents(i) * 100) / sum) * 360) / 100)
                 PieGraphic.FillRectangle(BRUSH, 450, yCoord, 20, 20)
                 PieGraphic.DrawString(Arr_1(i), legend_font, Brushes.Black, New Point(500, yCoord))
                 yCoord += 30
             End Using
 
-            ' pos keeps the running percentage unrounded; it sets the next slice's start angle.
-            pos += ((PiePercents(i) * 100) / sum)
+            ' startPercent keeps the running percentage unrounded for the next slice's start angle.
+            startPercent += ((PiePercents(i) * 100) / sum)
         Next
 
     End Sub
