@@ -14,8 +14,9 @@ if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:99
   if ! kill -0 $(cat /tmp/.X99-lock 2>/dev/null) 2>/dev/null; then
     rm -f /tmp/.X99-lock /tmp/.X11-unix/X99
-    Xvfb :99 -screen 0 1400x900x24 >/dev/null 2>&1 &
-    sleep 2
+    # -noreset: a server that resets when its last client leaves drops the clients that connect meanwhile.
+    Xvfb :99 -noreset -screen 0 1400x900x24 >/dev/null 2>&1 &
+    for _ in $(seq 50); do [ -S /tmp/.X11-unix/X99 ] && break; sleep 0.2; done
   fi
 fi
 
