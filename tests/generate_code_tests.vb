@@ -53,6 +53,7 @@ Public Class generate_code_tests
     Public Sub generate_code_reports_a_mail_server_that_cannot_be_reached()
         new_database()
         Process.Start("pkill", "-f mail_server.py").WaitForExit()
+        Process.Start("pidwait", "-f mail_server.py").WaitForExit()
         Try
             Assert.Equal({": Message could not be sent."}, generate_code(user, session))
         Finally

@@ -30,6 +30,12 @@ Module harness
             thread.IsBackground = True
             thread.Start()
             ready.WaitOne()
+            ' The UI thread ends before the test domain unloads: libgdiplus can free a font twice
+            ' when the unload finalizes fonts while that thread still runs.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                                 invoker.Invoke(Sub() Application.ExitThread())
+                                                                 thread.Join()
+                                                             End Sub
         End If
         messages.Clear()
         Dim failure As Exception = Nothing
